@@ -249,7 +249,7 @@ Public Class clsStandardFächer
         Return -1
     End Function
 
-    Default Public Property Fach(ByVal Index As Integer) As clsStandardFach
+    Default Public Property Item(ByVal Index As Integer) As clsStandardFach
         Get
             Return fFach(Index)
         End Get
@@ -261,7 +261,7 @@ Public Class clsStandardFächer
     ''' <summary>
     ''' An unknown name gives index -1, which throws.
     ''' </summary>
-    Default Public Property Fach(ByVal FachNam As String) As clsStandardFach
+    Default Public Property Item(ByVal FachNam As String) As clsStandardFach
         Get
             Return fFach(IndexOf(FachNam))
         End Get

@@ -231,7 +231,7 @@ Public Class clsSchulnoten
 End Class
 Public Class clsJahrgänge
     Private jJahrgang() As clsJahrgang
-    Default Public Property Jahrgang(ByVal Jahr As Int32) As clsJahrgang
+    Default Public Property Item(ByVal Jahr As Int32) As clsJahrgang
         Get
             Return jJahrgang(Jahr)
         End Get
@@ -294,7 +294,7 @@ Public Class clsJahrgang
 End Class
 Public Class clsFächer
     Private fFach() As clsFach
-    Default Public Property Fach(ByVal FachIndex As Int32) As clsFach
+    Default Public Property Item(ByVal FachIndex As Int32) As clsFach
         Get
             Return fFach(FachIndex)
         End Get
@@ -484,7 +484,7 @@ Public Class clsFach
 End Class
 Public Class clsNoten
     Private nNote() As clsNote
-    Default Public Property Note(ByVal NotenIndex As Int32) As clsNote
+    Default Public Property Item(ByVal NotenIndex As Int32) As clsNote
         Get
             Return nNote(NotenIndex)
         End Get

@@ -7,6 +7,15 @@ Public Class frmHaupt
     Private Spaltemdl, Richtungmdl As Byte
     Private Spaltesch, Richtungsch As Byte
 
+    Public Sub New(ByVal Datei As clsSchulnoten, ByVal StandardFächer As clsStandardFächer)
+        InitializeComponent()
+        Me.Datei = Datei
+        Me.StandardFächer = StandardFächer
+        AddHandler Datei.GespeichertChange, AddressOf Datei_GespeichertChange
+        AddHandler ProgrammUpdate.Neustarten, AddressOf ProgrammUpdate_Neustarten
+        AddHandler FormClosing, AddressOf frmHaupt_FormClosing
+    End Sub
+
     ''' <summary>
     ''' The waiting side blocks on Manual, so Set must be reached on every path. Marking the data as
     ''' saved keeps the later close from asking a second time.

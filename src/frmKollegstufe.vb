@@ -13,6 +13,14 @@ Public Class frmKollegstufe
     Dim NotenIndex As Integer
     Dim NichtsMachen As Boolean
 
+    Public Sub New(ByVal KollegstufenFächer As clsKollegstufe)
+        InitializeComponent()
+        Me.KollegstufenFächer = KollegstufenFächer
+        AddHandler ProgrammUpdate.Neustarten, AddressOf ProgrammUpdate_Neustarten
+        KollegGespeichert = True
+        Aktualisieren()
+    End Sub
+
     Private Sub frmKollegstufe_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' On Windows shutdown only Yes/No is offered, so Ausschalten returns True and the close
         ' proceeds.

@@ -17,7 +17,7 @@ Public Class frmVerlauf
         For i = 0 To 23
             ' The date is advanced before sampling. For example, at i = 0 the label reads "Sep"
             ' (Monate(8)) and the total is taken on 1 October.
-            tmp = tmp.AddMonths(1) : tmpGesamte(i) = Fächer.GetGesamtPunkte(tmp).Gesamt
+            tmp = tmp.AddMonths(1) : tmpGesamte(i) = Fächer.GetGesamtPunkte(tmp).GesamtPunktzahl
             LabelMonate(i) = New Label : With LabelMonate(i)
                 .AutoSize = True : .Text = Monate((i + 8) Mod 12) : .Left = i * (PictureBox1.Width / 24)
                 .Top = PictureBox1.Top + PictureBox1.Height + 2

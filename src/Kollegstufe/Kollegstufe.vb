@@ -55,9 +55,9 @@ Public Class clsKollegstufe
                     Dim NotenXML As Xml.XmlNodeList = HalbjahreXml(j).SelectNodes("Note")
                     For k = 0 To NotenXML.Count - 1
                         .Add(NotenXML(k).Attributes("IstMündlich").InnerText)
-                        .Note(k).Punkte = Short.Parse(NotenXML(k).Attributes("Punkte").InnerText)
-                        .Note(k).Beschreibung = NotenXML(k).Attributes("Beschreibung").InnerText
-                        .Note(k).Datum = CDate(NotenXML(k).Attributes("Datum").InnerText)
+                        .Noten(k).Punkte = Short.Parse(NotenXML(k).Attributes("Punkte").InnerText)
+                        .Noten(k).Beschreibung = NotenXML(k).Attributes("Beschreibung").InnerText
+                        .Noten(k).Datum = CDate(NotenXML(k).Attributes("Datum").InnerText)
                     Next k
                 End With
             Next j
@@ -84,7 +84,7 @@ Public Class clsKollegstufe
                         Element2.Attributes.Append(Document.CreateAttribute("Index")).Value = j.ToString()
                         .ChildNodes(i).AppendChild(Element2)
                         For k = 0 To Fächer(i).HalbjahrNoten(j).Count - 1
-                            With Fächer(i).HalbjahrNoten(j).Note(k)
+                            With Fächer(i).HalbjahrNoten(j).Noten(k)
                                 Element = Document.CreateElement("Note")
                                 Element.Attributes.Append(Document.CreateAttribute("Punkte")).Value = .Punkte.ToString()
                                 Element.Attributes.Append(Document.CreateAttribute("Beschreibung")).Value = .Beschreibung
@@ -118,7 +118,7 @@ End Class
 Public Class clsKollegFächer
     Private fFach() As clsKollegFach
 
-    Default Public Property Fach(ByVal Index As Integer) As clsKollegFach
+    Default Public Property Item(ByVal Index As Integer) As clsKollegFach
         Get
             Return fFach(Index)
         End Get
@@ -272,7 +272,7 @@ Public Class clsKollegFächer
         End If
         Dim Ergebnis As GesamtPunkte
         Ergebnis.EingebrachteHalbjahre = VollePunktzahlHalbjahre
-        Ergebnis.a = Gesamtpunkte
+        Ergebnis.GesamtPunktzahl = Gesamtpunkte
         Ergebnis.HalbjahresLeistungen = Haljahrespunkte
         Return Ergebnis
     End Function
@@ -360,7 +360,7 @@ Public Class clsKollegNoten
         End Get
     End Property
 
-    Default Public Property Note(ByVal Index As Integer) As clsKollegNote
+    Default Public Property Noten(ByVal Index As Integer) As clsKollegNote
         Get
             Return nNoten(Index)
         End Get
