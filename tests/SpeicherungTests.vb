@@ -1,7 +1,6 @@
 Public Class SpeicherungTests
     Public Sub New()
-        SpeicherungsPfad = IO.Path.Combine(IO.Path.GetTempPath(), "SchulnotenTests-" & Guid.NewGuid.ToString("N")) & "/"
-        IO.Directory.CreateDirectory(SpeicherungsPfad)
+        NeuerSpeicherort()
     End Sub
 
     <Fact>
