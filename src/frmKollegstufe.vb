@@ -9,8 +9,8 @@ Public Class frmKollegstufe
     Dim inKollegGespeichert As Boolean
     Dim NotenArtIndex As Short
 
-    Dim FächerIndex As Integer
-    Dim NotenIndex As Integer
+    Dim FächerIndex As Integer = -1
+    Dim NotenIndex As Integer = -1
     Dim NichtsMachen As Boolean
 
     Public Sub New(ByVal KollegstufenFächer As clsKollegstufe)

@@ -27,6 +27,8 @@ Public Class FensterTests
             Assert.True(Fenster.KollegGespeichert)
             Assert.Equal("Kollegstufenmodul", Fenster.Text)
             Assert.Equal("Mathematik", CType(Fenster.Controls.Find("lsvFächer", True)(0), ListView).Items(0).Text)
+            ' Before a subject and a grade are chosen, checking the inputs (as closing does) touches no grade.
+            Assert.True(Fenster.ValidateChildren())
         End Using
     End Sub
 End Class
