@@ -26,9 +26,25 @@ Public Class FensterTests
         Using Fenster As New frmKollegstufe(Kollegstufe)
             Assert.True(Fenster.KollegGespeichert)
             Assert.Equal("Kollegstufenmodul", Fenster.Text)
-            Assert.Equal("Mathematik", CType(Fenster.Controls.Find("lsvFächer", True)(0), ListView).Items(0).Text)
+            Assert.Equal("Mathematik", Steuerelement(Of ListView)(Fenster, "lsvFächer").Items(0).Text)
             ' Before a subject and a grade are chosen, checking the inputs (as closing does) touches no grade.
             Assert.True(Fenster.ValidateChildren())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub KollegstufenfächerKommenAusDemKatalog()
+        ImProgrammordner("FensterTests.KatalogFülltDieListen", NeuerOrdner())
+    End Sub
+
+    Public Shared Sub KatalogFülltDieListen()
+        Using Dialog As New frmKollegstufenFächer(New Kollegstufe.clsKollegFächer)
+            Dim Leistungskurse As ComboBox = Steuerelement(Of ComboBox)(Dialog, "cmbLK1")
+            Dim Fächer As ComboBox = Steuerelement(Of ComboBox)(Dialog, "cmbFach")
+            Assert.Contains("Mathematik", Leistungskurse.Items.Cast(Of String))
+            Assert.DoesNotContain("Sozialkunde", Leistungskurse.Items.Cast(Of String))
+            Assert.Contains("Sozialkunde", Fächer.Items.Cast(Of String))
+            Assert.Equal(Leistungskurse.Items.Count, Steuerelement(Of ComboBox)(Dialog, "cmbLK2").Items.Count)
         End Using
     End Sub
 End Class

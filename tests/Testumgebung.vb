@@ -6,8 +6,59 @@ Friend Module Testumgebung
     ''' Points SpeicherungsPfad at a new empty folder and sets up the updater that the main windows join.
     ''' </summary>
     Friend Sub NeuerSpeicherort()
-        SpeicherungsPfad = IO.Path.Combine(IO.Path.GetTempPath(), "SchulnotenTests-" & Guid.NewGuid.ToString("N")) & "/"
-        IO.Directory.CreateDirectory(SpeicherungsPfad)
+        SpeicherungsPfad = NeuerOrdner() & "/"
         ProgrammUpdate = New ValdaVio.UpdateLib.Update("Schulnoten", "Schulnoten.exe", "2.0.0", "", "", New String() {}, "0")
     End Sub
+
+    Friend Function NeuerOrdner() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "SchulnotenTests-" & Guid.NewGuid.ToString("N"))).FullName
+    End Function
+
+    ''' <summary>
+    ''' Application.StartupPath of the test host is not the program folder, so the parts that read files
+    ''' beside the program run in a child process started from a copy of the test folder, which holds the
+    ''' program and its data files: Main there calls Teil ("Class.Method", Shared), with HOME in Heim.
+    ''' </summary>
+    Friend Function ImProgrammordner(ByVal Teil As String, ByVal Heim As String) As String
+        Dim Programmordner As String = NeuerOrdner()
+        For Each Datei As String In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
+            IO.File.Copy(Datei, IO.Path.Combine(Programmordner, IO.Path.GetFileName(Datei)))
+        Next
+        Dim Info As New ProcessStartInfo("mono", """" & IO.Path.Combine(Programmordner, "Schulnoten.Tests.exe") & """ " & Teil) With {
+            .UseShellExecute = False, .RedirectStandardError = True}
+        Info.EnvironmentVariables("HOME") = Heim
+        Info.EnvironmentVariables("XDG_CONFIG_HOME") = IO.Path.Combine(Heim, ".config")
+        Using Kind As Process = Process.Start(Info)
+            Dim Fehler As String = Kind.StandardError.ReadToEnd()
+            Kind.WaitForExit()
+            Assert.True(Kind.ExitCode = 0, Fehler)
+        End Using
+        Return Programmordner
+    End Function
+
+    Public Function Main(ByVal Argumente As String()) As Integer
+        Dim Teil As String() = Argumente(0).Split("."c)
+        Try
+            GetType(Testumgebung).Assembly.GetType("Schulnoten.Tests." & Teil(0)).GetMethod(Teil(1)).Invoke(Nothing, Nothing)
+            Return 0
+        Catch ex As Reflection.TargetInvocationException
+            Console.Error.WriteLine(ex.InnerException.ToString)
+            Return 1
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Runs the program's start (mdlSchulnoten.Main) up to the login window, which is then closed.
+    ''' </summary>
+    Public Sub StarteBisZurAnmeldung()
+        Using Zeitgeber As New Timer With {.Interval = 100}
+            AddHandler Zeitgeber.Tick, Sub() Application.OpenForms.OfType(Of frmAnmelden)().FirstOrDefault()?.Close()
+            Zeitgeber.Start()
+            mdlSchulnoten.Main()
+        End Using
+    End Sub
+
+    Friend Function Steuerelement(Of T As Control)(ByVal Fenster As Form, ByVal Name As String) As T
+        Return CType(Fenster.Controls.Find(Name, True)(0), T)
+    End Function
 End Module
