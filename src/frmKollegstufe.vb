@@ -656,6 +656,11 @@ Public Class frmKollegstufe
     Private Sub mnuHilfeInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHilfeInfo.Click
         frmInfo.ShowDialog(Me)
     End Sub
+    Private Sub UpdatesSuchenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatesSuchenToolStripMenuItem.Click
+        ' As at the start, an installed update ends the program.
+        If ProgrammUpdate.InstalliereUpdate(True) = True Then End
+    End Sub
+
     Private Sub UpdatehistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatehistoryToolStripMenuItem.Click
         ProgrammUpdate.ZeigeUpdateHistory(Me)
 

@@ -58,7 +58,29 @@ Friend Module Testumgebung
         End Using
     End Sub
 
-    Friend Function Steuerelement(Of T As Control)(ByVal Fenster As Form, ByVal Name As String) As T
-        Return CType(Fenster.Controls.Find(Name, True)(0), T)
+    ''' <summary>
+    ''' Runs Aktion and answers each message box or dialog that it opens with Antwort; gives their titles.
+    ''' </summary>
+    Friend Function MitAntwort(ByVal Antwort As DialogResult, ByVal Aktion As Action) As List(Of String)
+        Dim Titel As New List(Of String)
+        Dim Vorher As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
+        Using Zeitgeber As New Timer With {.Interval = 50}
+            AddHandler Zeitgeber.Tick, Sub()
+                                           For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Except(Vorher).Where(Function(F) F.Modal).ToList
+                                               Titel.Add(Dialog.Text)
+                                               Dialog.DialogResult = Antwort
+                                           Next
+                                       End Sub
+            Zeitgeber.Start()
+            Aktion()
+        End Using
+        Return Titel
+    End Function
+
+    ''' <summary>
+    ''' A control or menu entry of a window, by its name in the Designer.
+    ''' </summary>
+    Friend Function Element(Of T)(ByVal Fenster As Form, ByVal Name As String) As T
+        Return CType(Fenster.GetType.GetProperty(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Fenster), T)
     End Function
 End Module
