@@ -53,7 +53,7 @@ Public Class FensterTests
         Using Haupt As New frmHaupt(New clsSchulnoten, New clsStandardFächer), Kollegstufe As New frmKollegstufe(New Kollegstufe.clsKollegstufe)
             For Each Fenster As Form In New Form() {Haupt, Kollegstufe}
                 Fenster.Show()
-                Assert.Equal({"Schulnoten"}, MitAntwort(DialogResult.OK, Sub() Element(Of ToolStripMenuItem)(Fenster, "UpdatesSuchenToolStripMenuItem").PerformClick()))
+                Assert.Equal({"Es wurde kein Update gefunden." & Environment.NewLine & "Installierte Version: 2.0.0"}, MitAntwort(Sub() Klicke(Fenster, "UpdatesSuchenToolStripMenuItem"), {DialogResult.OK}))
                 Assert.True(Fenster.Visible)
             Next
         End Using

@@ -59,28 +59,52 @@ Friend Module Testumgebung
     End Sub
 
     ''' <summary>
-    ''' Runs Aktion and answers each message box or dialog that it opens with Antwort; gives their titles.
+    ''' Runs Aktion and answers the message boxes and dialogs that it opens, in turn, with Antworten (the last one
+    ''' answers all further ones), after Ausfüllen has filled each; gives the text of each message box and the
+    ''' title of each other dialog.
     ''' </summary>
-    Friend Function MitAntwort(ByVal Antwort As DialogResult, ByVal Aktion As Action) As List(Of String)
-        Dim Titel As New List(Of String)
-        Dim Vorher As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
+    Friend Function MitAntwort(ByVal Aktion As Action, ByVal Antworten As DialogResult(), Optional ByVal Ausfüllen As Action(Of Form) = Nothing) As List(Of String)
+        Dim Meldungen As New List(Of String)
+        Dim Bearbeitet As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
         Using Zeitgeber As New Timer With {.Interval = 50}
             AddHandler Zeitgeber.Tick, Sub()
-                                           For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Except(Vorher).Where(Function(F) F.Modal).ToList
-                                               Titel.Add(Dialog.Text)
+                                           For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Except(Bearbeitet).Where(Function(F) F.Modal).ToList
+                                               Bearbeitet.Add(Dialog)
+                                               Dim Text As Reflection.FieldInfo = Dialog.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                               Meldungen.Add(If(Text Is Nothing, Dialog.Text, CStr(Text.GetValue(Dialog))))
+                                               Dim Antwort As DialogResult = Antworten(Math.Min(Meldungen.Count, Antworten.Length) - 1)
+                                               If Ausfüllen IsNot Nothing Then Ausfüllen(Dialog)
                                                Dialog.DialogResult = Antwort
                                            Next
                                        End Sub
             Zeitgeber.Start()
             Aktion()
         End Using
-        Return Titel
+        Return Meldungen
     End Function
 
     ''' <summary>
-    ''' A control or menu entry of a window, by its name in the Designer.
+    ''' Lets the windows' timers run, which take over a choice in a list.
     ''' </summary>
-    Friend Function Element(Of T)(ByVal Fenster As Form, ByVal Name As String) As T
-        Return CType(Fenster.GetType.GetProperty(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Fenster), T)
+    Friend Sub Warte()
+        Dim Ende As Date = Now.AddMilliseconds(100)
+        Do While Now < Ende
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' A control, menu entry or field of a window, by its name in the window's code.
+    ''' </summary>
+    Friend Function Element(Of T)(ByVal Fenster As Object, ByVal Name As String) As T
+        Const Alle As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Dim Eigenschaft As Reflection.PropertyInfo = Fenster.GetType.GetProperty(Name, Alle)
+        If Eigenschaft IsNot Nothing Then Return CType(Eigenschaft.GetValue(Fenster), T)
+        Return CType(Fenster.GetType.GetField(Name, Alle).GetValue(Fenster), T)
     End Function
+
+    Friend Sub Klicke(ByVal Fenster As Form, ByVal Name As String)
+        Element(Of Object)(Fenster, Name).PerformClick()
+    End Sub
 End Module

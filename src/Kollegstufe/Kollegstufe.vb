@@ -19,8 +19,8 @@ Public Class clsKollegstufe
                 File = New System.IO.FileStream(SpeicherungsPfad & Benutzer & ".knt", IO.FileMode.Open)
                 Dim Algorithmus As New System.Security.Cryptography.RijndaelManaged
                 Dim CryptoService As System.Security.Cryptography.ICryptoTransform = _
-                    Algorithmus.CreateDecryptor(System.Text.ASCIIEncoding.ASCII.GetBytes(Passwort & "PLACEHOLDER_KEY_PADDING_32_CHARS".Substring(0, 32 - Passwort.Length)), _
-                    System.Text.ASCIIEncoding.ASCII.GetBytes("PLACEHOLDER_IV16"))
+                    Algorithmus.CreateDecryptor(System.Text.ASCIIEncoding.ASCII.GetBytes(Passwort & "KEY_PADDING_PLACEHOLDER_32_CHARS".Substring(0, 32 - Passwort.Length)), _
+                    System.Text.ASCIIEncoding.ASCII.GetBytes("IV_PLACEHOLDER16"))
                 Dim S As New System.Security.Cryptography.CryptoStream(File, CryptoService, Security.Cryptography.CryptoStreamMode.Read)
                 Dim Reader As New IO.StreamReader(S, True)
                 Dim Version As String = Reader.ReadLine
@@ -104,8 +104,8 @@ Public Class clsKollegstufe
         Dim File As New System.IO.FileStream(SpeicherungsPfad & Benutzer & ".knt", IO.FileMode.Create)
         Dim Algo As New System.Security.Cryptography.RijndaelManaged
         Dim CryptoTrans As System.Security.Cryptography.ICryptoTransform = _
-            Algo.CreateEncryptor(System.Text.ASCIIEncoding.ASCII.GetBytes(Passwort & "PLACEHOLDER_KEY_PADDING_32_CHARS".Substring(0, 32 - Passwort.Length)), _
-            System.Text.ASCIIEncoding.ASCII.GetBytes("PLACEHOLDER_IV16"))
+            Algo.CreateEncryptor(System.Text.ASCIIEncoding.ASCII.GetBytes(Passwort & "KEY_PADDING_PLACEHOLDER_32_CHARS".Substring(0, 32 - Passwort.Length)), _
+            System.Text.ASCIIEncoding.ASCII.GetBytes("IV_PLACEHOLDER16"))
         Dim CS As New System.Security.Cryptography.CryptoStream(File, CryptoTrans, Security.Cryptography.CryptoStreamMode.Write)
         Dim SW As New IO.StreamWriter(CS, System.Text.Encoding.UTF8)
         SW.WriteLine(1)
