@@ -17,13 +17,14 @@ Friend Module Testumgebung
     ''' <summary>
     ''' Application.StartupPath of the test host is not the program folder, so the parts that read files
     ''' beside the program run in a child process started from a copy of the test folder, which holds the
-    ''' program and its data files: Main there calls Teil ("Class.Method", Shared), with HOME in Heim.
+    ''' program and its data files (and a file Portable, if asked): Main there calls Teil ("Class.Method", Shared), with HOME in Heim.
     ''' </summary>
-    Friend Function ImProgrammordner(ByVal Teil As String, ByVal Heim As String) As String
+    Friend Function ImProgrammordner(ByVal Teil As String, ByVal Heim As String, Optional ByVal Portable As Boolean = False) As String
         Dim Programmordner As String = NeuerOrdner()
         For Each Datei As String In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
             IO.File.Copy(Datei, IO.Path.Combine(Programmordner, IO.Path.GetFileName(Datei)))
         Next
+        If Portable Then IO.File.WriteAllText(IO.Path.Combine(Programmordner, "Portable"), "")
         Dim Info As New ProcessStartInfo("mono", """" & IO.Path.Combine(Programmordner, "Schulnoten.Tests.exe") & """ " & Teil) With {
             .UseShellExecute = False, .RedirectStandardError = True}
         Info.EnvironmentVariables("HOME") = Heim
