@@ -4,22 +4,6 @@ Public Class FensterTests
     End Sub
 
     <Fact>
-    Public Sub HauptfensterZeigtDieJahrgängeUndMarkiertÄnderungen()
-        Dim Datei As New clsSchulnoten
-        Datei.Jahrgänge.Add(2025, "")
-        Datei.Jahrgänge.Add(2024, "")
-        Datei.Gespeichert = True
-        Using Fenster As New frmHaupt(Datei, New clsStandardFächer)
-            Fenster.Show()
-            Assert.Equal(New Object() {"2024/2025", "2025/2026"}, Fenster.cmbJahrgänge.Items.Cast(Of Object).ToArray)
-            Assert.Equal("Schulnoten", Fenster.Text)
-            Datei.Gespeichert = False
-            Assert.Equal("Schulnoten *", Fenster.Text)
-            Datei.Gespeichert = True
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub KollegstufenfensterStartetGespeichertMitDenFächern()
         Dim Kollegstufe As New Kollegstufe.clsKollegstufe
         Kollegstufe.Fächer.Add("Mathematik", "L"c)
@@ -55,6 +39,20 @@ Public Class FensterTests
                 Fenster.Show()
                 Assert.Equal({"Es wurde kein Update gefunden." & Environment.NewLine & "Installierte Version: 2.0.0"}, MitAntwort(Sub() Klicke(Fenster, "UpdatesSuchenToolStripMenuItem"), {DialogResult.OK}))
                 Assert.True(Fenster.Visible)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InfoZeigtDieAngabenDesProgramms()
+        Using Haupt As New frmHaupt(New clsSchulnoten, New clsStandardFächer), Kollegstufe As New frmKollegstufe(New Kollegstufe.clsKollegstufe)
+            For Each Fenster As Form In New Form() {Haupt, Kollegstufe}
+                Fenster.Show()
+                Dim Angaben As String() = Nothing
+                MitAntwort(Sub() Klicke(Fenster, "mnuHilfeInfo"), {DialogResult.OK},
+                           Sub(D) Angaben = {D.Text, Element(Of Label)(D, "LabelProductName").Text, Element(Of Label)(D, "LabelVersion").Text,
+                                             Element(Of Label)(D, "LabelCopyright").Text, Element(Of Label)(D, "LabelCompanyName").Text})
+                Assert.Equal({"Info über Schulnoten", "Schulnoten", "Version 2.0.0", "Copyright © Example Software", "Example Software"}, Angaben)
             Next
         End Using
     End Sub

@@ -74,8 +74,11 @@ Friend Module Testumgebung
                                                Dim Text As Reflection.FieldInfo = Dialog.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                                Meldungen.Add(If(Text Is Nothing, Dialog.Text, CStr(Text.GetValue(Dialog))))
                                                Dim Antwort As DialogResult = Antworten(Math.Min(Meldungen.Count, Antworten.Length) - 1)
-                                               If Ausfüllen IsNot Nothing Then Ausfüllen(Dialog)
-                                               Dialog.DialogResult = Antwort
+                                               ' Posted, so that the timer is free again for a dialog that Ausfüllen opens.
+                                               Dialog.BeginInvoke(New Action(Sub()
+                                                                                 If Ausfüllen IsNot Nothing Then Ausfüllen(Dialog)
+                                                                                 Dialog.DialogResult = Antwort
+                                                                             End Sub))
                                            Next
                                        End Sub
             Zeitgeber.Start()
