@@ -8,6 +8,7 @@ Public Class SpeicherungTests
         Dim Datei As New clsSchulnoten
         Datei.Benutzer = "Anna"
         Datei.Passwort = "geheim"
+        Datei.Optionen.NächsteSchCount = 5
         With Datei.Jahrgänge(Datei.Jahrgänge.Add(2025, "")).Fächer
             With .Item(.Add("Mathematik", True, True))
                 .MündlicheNoten.Add(2, 2.5, "Abfrage", New Date(2025, 10, 6))
@@ -19,6 +20,7 @@ Public Class SpeicherungTests
         Dim Geöffnet As New clsSchulnoten
         Assert.True(Geöffnet.Öffnen("Anna", "geheim"))
         Assert.Equal(2025, Geöffnet.Jahrgänge(0).Jahrgang)
+        Assert.Equal(5, Geöffnet.Optionen.NächsteSchCount)
         With Geöffnet.Jahrgänge(0).Fächer(0)
             Assert.Equal("Mathematik", .Name)
             Assert.True(.SchulaufgabenDoppelt)
