@@ -260,7 +260,7 @@ Public Class clsKollegFächer
             Array.Sort(Of Short, String)(Punkte, Texte)
             Dim Count As Integer = 0
             For k = Punkte.GetUpperBound(0) To 0 Step -1
-                If Count >= 22 - GesamtAnzahlHalbjahre Then
+                If Count >= 22 - GesamtAnzahlHalbjahre OrElse Punkte(k) = -1 Then
                     Exit For
                 Else
                     Gesamtpunkte += Punkte(k)
