@@ -1,51 +1,34 @@
 Imports Schulnoten.Kollegstufe
 
 Public Class KollegstufeTests
-    ''' <summary>
-    ''' Adds a grade to a half-year (0 to 3: 12/1 to 13/2, 4: Facharbeit, 5: Abiturprüfung) of a subject.
-    ''' </summary>
-    Private Shared Sub Note(ByVal Fach As clsKollegFach, ByVal Halbjahr As Integer, ByVal Punkte As Short, ByVal Mündlich As Boolean, Optional ByVal Datum As Date = Nothing)
-        With Fach.HalbjahrNoten(Halbjahr)
-            .Add(Mündlich)
-            .Noten(.Count - 1).Punkte = Punkte
-            If Datum <> Nothing Then .Noten(.Count - 1).Datum = Datum
-        End With
-    End Sub
-
-    Private Shared Function Fach(ByVal Fächer As clsKollegFächer, ByVal Name As String, ByVal Wahl As Char, Optional ByVal EHalbjahre As Byte = 0) As clsKollegFach
-        Fächer.Add(Name, Wahl)
-        Fächer(Fächer.Count - 1).EHalbjahre = EHalbjahre
-        Return Fächer(Fächer.Count - 1)
-    End Function
-
     <Fact>
     Public Sub HalbjahrespunkteJeNachArt()
         Dim Fächer As New clsKollegFächer
-        Dim Physik As clsKollegFach = Fach(Fächer, "Physik", "X"c)
-        Note(Physik, 0, 9, False) : Note(Physik, 0, 12, True) : Note(Physik, 0, 6, True) : Note(Physik, 0, -1, False)
-        Note(Physik, 1, 10, False) : Note(Physik, 1, 13, False) : Note(Physik, 1, 7, True) : Note(Physik, 1, 1, True, Now.AddDays(1))
-        Note(Physik, 2, 8, False)
-        Note(Physik, 3, -1, True)
-        Dim Mathematik As clsKollegFach = Fach(Fächer, "Mathematik", "L"c)
-        Note(Mathematik, 0, 10, False) : Note(Mathematik, 0, 13, True)
-        Note(Mathematik, 4, 12, False) : Note(Mathematik, 4, 8, True) : Note(Mathematik, 4, 15, True)
-        Note(Mathematik, 5, 9, False) : Note(Mathematik, 5, 12, True)
-        Note(Mathematik, 1, 0, True)
+        Dim Physik As clsKollegFach = Kollegfach(Fächer, "Physik", "X"c)
+        Kollegnote(Physik, 0, 9, False) : Kollegnote(Physik, 0, 12, True) : Kollegnote(Physik, 0, 6, True) : Kollegnote(Physik, 0, -1, False)
+        Kollegnote(Physik, 1, 10, False) : Kollegnote(Physik, 1, 13, False) : Kollegnote(Physik, 1, 7, True) : Kollegnote(Physik, 1, 1, True, Now.AddDays(1))
+        Kollegnote(Physik, 2, 8, False)
+        Kollegnote(Physik, 3, -1, True)
+        Dim Mathematik As clsKollegFach = Kollegfach(Fächer, "Mathematik", "L"c)
+        Kollegnote(Mathematik, 0, 10, False) : Kollegnote(Mathematik, 0, 13, True)
+        Kollegnote(Mathematik, 4, 12, False) : Kollegnote(Mathematik, 4, 8, True) : Kollegnote(Mathematik, 4, 15, True)
+        Kollegnote(Mathematik, 5, 9, False) : Kollegnote(Mathematik, 5, 12, True)
+        Kollegnote(Mathematik, 1, 0, True)
         Assert.Equal({9S, 10S, 8S, -1S}, Enumerable.Range(0, 4).Select(Function(j) Physik.HalbjahrNoten(j).GetDurchschnitt))
         Assert.Equal({22S, 0S, 22S, 40S}, {0, 1, 4, 5}.Select(Function(j) Mathematik.HalbjahrNoten(j).GetDurchschnitt))
-        Note(Physik, 4, 12, False)
-        Note(Physik, 5, 10, True)
+        Kollegnote(Physik, 4, 12, False)
+        Kollegnote(Physik, 5, 10, True)
         Assert.Equal({24S, 40S}, {4, 5}.Select(Function(j) Physik.HalbjahrNoten(j).GetDurchschnitt))
     End Sub
 
     <Fact>
     Public Sub GesamtpunkteMitHochrechnung()
         Dim Fächer As New clsKollegFächer
-        Note(Fach(Fächer, "Mathematik", "L"c), 0, 10, True)
-        Note(Fach(Fächer, "Deutsch", "L"c), 0, 5, True)
-        Note(Fach(Fächer, "Englisch", "S"c), 0, 12, True)
-        Note(Fach(Fächer, "Physik", "A"c, 2), 0, 9, False)
-        Note(Fach(Fächer, "Chemie", "X"c), 0, 6, True)
+        Kollegnote(Kollegfach(Fächer, "Mathematik", "L"c), 0, 10, True)
+        Kollegnote(Kollegfach(Fächer, "Deutsch", "L"c), 0, 5, True)
+        Kollegnote(Kollegfach(Fächer, "Englisch", "S"c), 0, 12, True)
+        Kollegnote(Kollegfach(Fächer, "Physik", "A"c, 2), 0, 9, False)
+        Kollegnote(Kollegfach(Fächer, "Chemie", "X"c), 0, 6, True)
         Dim Punkte As GesamtPunkte = Fächer.GetGesamtPunkte()
         ' Mathematik 20 + 20 + 20 + 10 + 20 (Facharbeit, only the first Leistungskurs) + 40; Deutsch 10 + 10 + 10 + 5 + 20;
         ' Englisch 12 * 3 + 12 + 48; Physik 9 + 9 (12/1 and 12/2); Chemie 6 * 4.
@@ -62,9 +45,9 @@ Public Class KollegstufeTests
     Public Sub ZweiundzwanzigHalbjahreZählen()
         Dim Fächer As New clsKollegFächer
         For Punkte As Short = 1 To 6
-            Dim Grundkurs As clsKollegFach = Fach(Fächer, "Fach " & Punkte, "X"c, CByte(If(Punkte = 1, 2, 0)))
+            Dim Grundkurs As clsKollegFach = Kollegfach(Fächer, "Fach " & Punkte, "X"c, CByte(If(Punkte = 1, 2, 0)))
             For Halbjahr As Integer = 0 To 3
-                Note(Grundkurs, Halbjahr, Punkte, True)
+                Kollegnote(Grundkurs, Halbjahr, Punkte, True)
             Next
         Next
         Dim Ergebnis As GesamtPunkte = Fächer.GetGesamtPunkte()

@@ -111,4 +111,21 @@ Friend Module Testumgebung
     Friend Sub Klicke(ByVal Fenster As Form, ByVal Name As String)
         Element(Of Object)(Fenster, Name).PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' Adds a grade to a half-year (0 to 3: 12/1 to 13/2, 4: Facharbeit, 5: Abiturprüfung) of a subject.
+    ''' </summary>
+    Friend Sub Kollegnote(ByVal Fach As Kollegstufe.clsKollegFach, ByVal Halbjahr As Integer, ByVal Punkte As Short, ByVal Mündlich As Boolean, Optional ByVal Datum As Date = Nothing)
+        With Fach.HalbjahrNoten(Halbjahr)
+            .Add(Mündlich)
+            .Noten(.Count - 1).Punkte = Punkte
+            If Datum <> Nothing Then .Noten(.Count - 1).Datum = Datum
+        End With
+    End Sub
+
+    Friend Function Kollegfach(ByVal Fächer As Kollegstufe.clsKollegFächer, ByVal Name As String, ByVal Wahl As Char, Optional ByVal EHalbjahre As Byte = 0) As Kollegstufe.clsKollegFach
+        Fächer.Add(Name, Wahl)
+        Fächer(Fächer.Count - 1).EHalbjahre = EHalbjahre
+        Return Fächer(Fächer.Count - 1)
+    End Function
 End Module
