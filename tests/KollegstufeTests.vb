@@ -61,4 +61,27 @@ Public Class KollegstufeTests
     Public Sub AbiturnoteAusDenPunkten()
         Assert.Equal({1.0F, 1.1F, 3.0F, 4.0F, 5.6F}, {800S, 760S, 448S, 280S, 0S}.Select(Function(P) clsKollegFächer.GetAbiNote(P)))
     End Sub
+
+    <Fact>
+    Public Sub SpeichernUndÖffnenDerKnt()
+        NeuerSpeicherort()
+        Dim Kollegstufe As New clsKollegstufe
+        Kollegstufe.Öffnen("Anna", "geheim")
+        Dim Geschichte As clsKollegFach = Kollegfach(Kollegstufe.Fächer, "Geschichte", "C"c, 2)
+        Geschichte.Lehrer = "Herr Lang"
+        Geschichte.GKS = 2
+        Geschichte.Feld = 1
+        Kollegnote(Geschichte, 5, 11, True, New Date(2026, 5, 12))
+        Geschichte.HalbjahrNoten(5).Noten(0).Beschreibung = "Colloquium"
+        Kollegstufe.Speichern()
+
+        Dim Geöffnet As New clsKollegstufe
+        Assert.True(Geöffnet.Öffnen("Anna", "geheim"))
+        Assert.Equal(Now.Year, Geöffnet.Anfangsjahr)
+        With Geöffnet.Fächer(0)
+            Assert.Equal("Geschichte C Herr Lang 2 1 2", String.Join(" ", .Name, .Wahl, .Lehrer, .GKS, .Feld, .EHalbjahre))
+            Assert.Equal("11 Colloquium True " & New Date(2026, 5, 12).ToString, String.Join(" ", .HalbjahrNoten(5).Noten(0).Punkte, .HalbjahrNoten(5).Noten(0).Beschreibung, .HalbjahrNoten(5).Noten(0).IstMündlich, .HalbjahrNoten(5).Noten(0).Datum))
+        End With
+        Assert.False(New clsKollegstufe().Öffnen("Anna", "falsch"))
+    End Sub
 End Class
