@@ -45,11 +45,6 @@ Public Class KollegstufenfensterTests
         Warte()
     End Sub
 
-    Private Function Gib(ByVal Feld As String, ByVal Eingabe As String) As Boolean
-        Element(Of Control)(Fenster, Feld).Text = Eingabe
-        Return Fenster.ValidateChildren()
-    End Function
-
     <Fact>
     Public Sub StartetGespeichertMitDenFächern()
         Assert.True(Fenster.KollegGespeichert)
@@ -103,14 +98,14 @@ Public Class KollegstufenfensterTests
         Warte()
         With Kollegstufe.Fächer(2).HalbjahrNoten(0)
             Assert.True(.Noten(1).IstMündlich)
-            Assert.False(Gib("txtPunkte", "16"))
-            Assert.True(Gib("txtPunkte", "14"))
-            Assert.True(Gib("txtBeschreibung", "Referat"))
+            Assert.False(Gib(Fenster, "txtPunkte", "16"))
+            Assert.True(Gib(Fenster, "txtPunkte", "14"))
+            Assert.True(Gib(Fenster, "txtBeschreibung", "Referat"))
             Element(Of DateTimePicker)(Fenster, "dtpDatum").Value = New Date(2024, 12, 9)
             Element(Of ComboBox)(Fenster, "cmbMdlSchrftl").SelectedIndex = 0
             Assert.Equal("14|Referat|" & New Date(2024, 12, 9).ToString & "|False", .Noten(1).Punkte & "|" & .Noten(1).Beschreibung & "|" & .Noten(1).Datum.ToString & "|" & .Noten(1).IstMündlich)
             Assert.Equal("Kollegstufenmodul *", Fenster.Text)
-            Assert.True(Gib("txtPunkte", ""))
+            Assert.True(Gib(Fenster, "txtPunkte", ""))
             Assert.Equal(-1S, .Noten(1).Punkte)
             Klicke(Fenster, "cmdEntfernen")
             Assert.Equal(1, .Count)
@@ -121,11 +116,11 @@ Public Class KollegstufenfensterTests
     <Fact>
     Public Sub LehrerUndAnfangsjahr()
         Wähle("Englisch", "12/1")
-        Assert.True(Gib("txtLehrer", " Frau Berg "))
+        Assert.True(Gib(Fenster, "txtLehrer", " Frau Berg "))
         Assert.Equal("Frau Berg", Kollegstufe.Fächer(1).Lehrer)
-        Assert.True(Gib("txtAnfangsjahr", "zwei"))
+        Assert.True(Gib(Fenster, "txtAnfangsjahr", "zwei"))
         Assert.Equal("2024", Element(Of TextBox)(Fenster, "txtAnfangsjahr").Text)
-        Assert.True(Gib("txtAnfangsjahr", "2023"))
+        Assert.True(Gib(Fenster, "txtAnfangsjahr", "2023"))
         Assert.Equal(2023, Kollegstufe.Anfangsjahr)
         Assert.Equal("Kollegstufenmodul *", Fenster.Text)
     End Sub
@@ -174,7 +169,7 @@ Public Class KollegstufenfensterTests
         Assert.Equal(Kollegstufe.GetSpeicherungXML.DocumentElement.OuterXml, Export.DocumentElement.OuterXml)
 
         Wähle("Englisch", "12/1")
-        Gib("txtLehrer", "Herr Graf")
+        Gib(Fenster, "txtLehrer", "Herr Graf")
         Assert.Equal({"Wollen Sie noch speichern?"}, MitAntwort(Sub() Fenster.Close(), {DialogResult.Cancel}))
         Assert.True(Fenster.Visible)
         Assert.Equal({"Wollen Sie noch speichern?"}, MitAntwort(Sub() Klicke(Fenster, "mnuDateiBenutzerWechseln"), {DialogResult.Yes}))

@@ -108,6 +108,14 @@ Friend Module Testumgebung
         Return CType(Fenster.GetType.GetField(Name, Alle).GetValue(Fenster), T)
     End Function
 
+    ''' <summary>
+    ''' Types Eingabe into a text box and leaves it, as the user does: Validating may refuse it.
+    ''' </summary>
+    Friend Function Gib(ByVal Fenster As Form, ByVal Feld As String, ByVal Eingabe As String) As Boolean
+        Element(Of Control)(Fenster, Feld).Text = Eingabe
+        Return Fenster.ValidateChildren()
+    End Function
+
     Friend Sub Klicke(ByVal Fenster As Form, ByVal Name As String)
         Element(Of Object)(Fenster, Name).PerformClick()
     End Sub
