@@ -18,6 +18,7 @@ Friend Module Testumgebung
     ''' Application.StartupPath of the test host is not the program folder, so the parts that read files
     ''' beside the program run in a child process started from a copy of the test folder, which holds the
     ''' program and its data files (and a file Portable, if asked): Main there calls Teil ("Class.Method", Shared), with HOME in Heim.
+    ''' Gives the copy, which is kept only with Portable, where it holds the data.
     ''' </summary>
     Friend Function ImProgrammordner(ByVal Teil As String, ByVal Heim As String, Optional ByVal Portable As Boolean = False) As String
         Dim Programmordner As String = NeuerOrdner()
@@ -34,6 +35,7 @@ Friend Module Testumgebung
             Kind.WaitForExit()
             Assert.True(Kind.ExitCode = 0, Fehler)
         End Using
+        If Not Portable Then IO.Directory.Delete(Programmordner, True)
         Return Programmordner
     End Function
 
