@@ -196,7 +196,7 @@ Public Class clsStandardFächer
                     Add(FFile.ReadLine, CBool(FFile.ReadLine), CBool(FFile.ReadLine))
                 Next
             Catch ex As Exception
-                MessageBox.Show(ex.Message, "Öffnen", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If ZeigeFehler Then MessageBox.Show(ex.Message, "Öffnen", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
                 If FFile IsNot Nothing Then FFile.Close()
             End Try

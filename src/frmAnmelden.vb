@@ -93,7 +93,7 @@ Public Class frmAnmelden
                     pnlHaupt.Enabled = True
                     txtPasswort.Focus()
                     Dim k As New clsSchulnoten
-                    k.Öffnen(txtNeuBenutzer.Text, txtNeuPasswort.Text)
+                    k.Öffnen(txtNeuBenutzer.Text.Trim, txtNeuPasswort.Text)
                     k.Speichern()
                     k = Nothing
                     txtNeuBenutzer.Text = ""

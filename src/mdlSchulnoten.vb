@@ -75,7 +75,7 @@ Module mdlSchulnoten
             ValdaVio.UpdateLib.Update.SetzeVersionRegistry("Schulnoten", "Schulnoten " & My.Application.Info.Version.ToString(3), My.Application.Info.Version)
         End If
         ' End stops the process at once once an update has been installed.
-        If ProgrammUpdate.InstalliereUpdate(False) = True Then End
+        If Einstellungen.AutoUpdate AndAlso ProgrammUpdate.InstalliereUpdate(False) = True Then End
 #End If
 
         Application.EnableVisualStyles()

@@ -35,7 +35,7 @@ Public Class AnmeldenTests
     Public Sub NeuerBenutzerBekommtSeineDatei()
         Using Anmelden As frmAnmelden = Anmeldefenster()
             Klicke(Anmelden, "cmdNeuerBenutzer")
-            Assert.Empty(Klick(Anmelden, "cmdNeuErstellen", "txtNeuBenutzer", "Anna", "txtNeuPasswort", "geheim", "txtNeuPasswortWiederholen", "geheim"))
+            Assert.Empty(Klick(Anmelden, "cmdNeuErstellen", "txtNeuBenutzer", " Anna ", "txtNeuPasswort", "geheim", "txtNeuPasswortWiederholen", "geheim"))
             Assert.Equal("Anna", Anmelden.BenutzerName)
             Assert.True(New clsSchulnoten().Öffnen("Anna", "geheim"))
             Klicke(Anmelden, "cmdNeuerBenutzer")

@@ -46,6 +46,15 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub KaputteStandardfächerMeldenSichNurAufWunsch()
+        Dim Kaputt As String = IO.Path.Combine(Heim, "Facher.std")
+        IO.File.WriteAllLines(Kaputt, {"1", "zwei"})
+        ' The start merges the two Facher.std files without a message.
+        Assert.Empty(MitAntwort(Sub() Call New clsStandardFächer().Öffnen(Kaputt, False), {DialogResult.OK}))
+        Assert.Single(MitAntwort(Sub() Call New clsStandardFächer().Öffnen(Kaputt, True), {DialogResult.OK}))
+    End Sub
+
+    <Fact>
     Public Sub ErsterStartMerktSichDasInstallationsdatum()
         Dim Beginn As Date = Now.AddSeconds(-1)
         Starte()
