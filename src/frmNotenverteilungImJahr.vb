@@ -121,38 +121,36 @@ Public Class frmNotenverteilungImJahr
         Next
 
 
-        ' If no grade is counted at all, bars and captions keep their previous state.
-        If MaxNotencount > 0 Then
-            ' The fullest month fills the height above the captions. With a top of 448 and a
-            ' maximum of 8, Schritt is 56, so a month with 3 grades gets a 168 pixel bar.
-            Schritt = lblBeschreibung(0).Top / MaxNotencount
+        ' With no grade counted at all, Schritt stays 0 and every month shows 0 grades.
+        ' The fullest month fills the height above the captions. With a top of 448 and a
+        ' maximum of 8, Schritt is 56, so a month with 3 grades gets a 168 pixel bar.
+        If MaxNotencount > 0 Then Schritt = lblBeschreibung(0).Top / MaxNotencount
 
-            For c = 1 To 12
-                lblMonat(c - 1).Height = CInt(Schritt * Monatenotencount(c))
-                lblMonat(c - 1).Top = lblBeschreibung(c - 1).Top - lblMonat(c - 1).Height
+        For c = 1 To 12
+            lblMonat(c - 1).Height = CInt(Schritt * Monatenotencount(c))
+            lblMonat(c - 1).Top = lblBeschreibung(c - 1).Top - lblMonat(c - 1).Height
 
-                DblNotenmittel = Monatenote(c) / Monatenotencount(c)
-                ' Rounding to one decimal keeps averages inside the colour bands below. For
-                ' example, 2.45 becomes 2.5, which is orange.
-                If Monatenotencount(c) > 0 Then
-                    NotenMittel = Math.Round(DblNotenmittel, 1, MidpointRounding.AwayFromZero)
-                Else
-                    NotenMittel = 0
-                End If
+            DblNotenmittel = Monatenote(c) / Monatenotencount(c)
+            ' Rounding to one decimal keeps averages inside the colour bands below. For
+            ' example, 2.45 becomes 2.5, which is orange.
+            If Monatenotencount(c) > 0 Then
+                NotenMittel = Math.Round(DblNotenmittel, 1, MidpointRounding.AwayFromZero)
+            Else
+                NotenMittel = 0
+            End If
 
-                lblBeschreibung(c - 1).Text = Monatenotencount(c) & " (" & NotenMittel & ")" & Environment.NewLine & Monat(c - 1)
+            lblBeschreibung(c - 1).Text = Monatenotencount(c) & " (" & NotenMittel & ")" & Environment.NewLine & Monat(c - 1)
 
-                ' An average of 0 (no grades) matches no case, so the bar keeps its colour.
-                Select Case NotenMittel
-                    Case 1 To 2.4
-                        lblMonat(c - 1).BackColor = Color.Green
-                    Case 2.5 To 4.4
-                        lblMonat(c - 1).BackColor = Color.Orange
-                    Case 4.5 To 6
-                        lblMonat(c - 1).BackColor = Color.Red
-                End Select
-            Next
-        End If
+            ' An average of 0 (no grades) matches no case, so the bar keeps its colour.
+            Select Case NotenMittel
+                Case 1 To 2.4
+                    lblMonat(c - 1).BackColor = Color.Green
+                Case 2.5 To 4.4
+                    lblMonat(c - 1).BackColor = Color.Orange
+                Case 4.5 To 6
+                    lblMonat(c - 1).BackColor = Color.Red
+            End Select
+        Next
     End Sub
 
     ''' <summary>
