@@ -66,7 +66,7 @@ Public Class frmHalbjahresEinbringungen
                                             lsvFächerHalbjahre.Items.Item(FacharbeitIndex).SubItems(5).Text = ""
                                             lsvFächerHalbjahre.Items.Item(FacharbeitIndex).SubItems(5).BackColor = lsvItem.BackColor
 
-                                            LK_Punkte -= Punkte.HalbjahresLeistungen(FacharbeitIndex, J)
+                                            lsvFächerHalbjahre.Items.Item(FacharbeitIndex).SubItems(7).Text = (CInt(lsvFächerHalbjahre.Items.Item(FacharbeitIndex).SubItems(7).Text) - Punkte.HalbjahresLeistungen(FacharbeitIndex, J)).ToString
                                             LeistungkursPunkte -= Punkte.HalbjahresLeistungen(FacharbeitIndex, J)
                                         End If
 

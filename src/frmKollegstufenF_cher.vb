@@ -129,6 +129,7 @@ Public Class frmKollegstufenFächer
                 d.Group = lsvGrundKurs.Groups(0)
                 d.Selected = True
                 d.EnsureVisible()
+                cmbFach.SelectedIndex = cmbFach.Items.IndexOf(Fach)
                 cmbFach_SelectedIndexChanged(sender, e)
             End If
         End Using
@@ -490,6 +491,7 @@ nextschleife:
                 If lsvGrundKurs.Items.Count < c + 1 Then c = lsvGrundKurs.Items.Count - 1
                 lsvGrundKurs.Items(c).Selected = True
             End If
+            StundenAnzeigen()
         End If
     End Sub
 

@@ -42,6 +42,33 @@ Public Class KollegstufeTests
     End Sub
 
     <Fact>
+    Public Sub NurEineFacharbeitZählt()
+        For Each EnglischZuerst As Boolean In {False, True}
+            Dim Fächer As New clsKollegFächer
+            If Not EnglischZuerst Then Kollegnote(Kollegfach(Fächer, "Mathematik", "L"c), 0, 10, True)
+            Dim Englisch As clsKollegFach = Kollegfach(Fächer, "Englisch", "L"c)
+            Kollegnote(Englisch, 0, 8, True)
+            Kollegnote(Englisch, 4, 13, True)
+            If EnglischZuerst Then Kollegnote(Kollegfach(Fächer, "Mathematik", "L"c), 0, 10, True)
+            ' Englisch's real Facharbeit (26) counts, Mathematik's projected one (20) does not: Mathematik 20 * 3 + 10 + 40,
+            ' Englisch 16 * 3 + 8 + 26 + 36, in the table's rows and totals as in the chart's total.
+            Using Tabelle As New frmHalbjahresEinbringungen(Fächer)
+                Assert.Equal(If(EnglischZuerst, {"118", "110"}, {"110", "118"}), Element(Of ListView)(Tabelle, "lsvFächerHalbjahre").Items.Cast(Of ListViewItem).Select(Function(Zeile) Zeile.SubItems(7).Text))
+                Assert.StartsWith("228 / 840", Element(Of Label)(Tabelle, "lblGesamt").Text)
+            End Using
+            Assert.Equal(228S, Fächer.GetGesamtPunkte().GesamtPunktzahl)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub HochrechnungNurAusBelegtenHalbjahren()
+        Dim Fächer As New clsKollegFächer
+        Kollegnote(Kollegfach(Fächer, "Chemie", "B"c), 2, 12, True)
+        Dim Punkte As GesamtPunkte = Fächer.GetGesamtPunkte()
+        Assert.Equal({-1S, -1S, 12S, 12S}, Enumerable.Range(0, 4).Select(Function(j) Punkte.HalbjahresLeistungen(0, j)))
+    End Sub
+
+    <Fact>
     Public Sub ZweiundzwanzigHalbjahreZählen()
         Dim Fächer As New clsKollegFächer
         For Punkte As Short = 1 To 6

@@ -68,6 +68,22 @@ Public Class KollegstufenfensterTests
             Assert.Contains("Sozialkunde", Grundkurse.Items.Cast(Of String))
             Assert.Equal(Leistungskurse.Items.Count, Element(Of ComboBox)(Dialog, "cmbLK2").Items.Count)
         End Using
+
+        ' A subject added while another row is chosen keeps its name and takes its values from the catalogue.
+        Dim Alte As New clsKollegFächer
+        Kollegfach(Alte, "Englisch", "X"c).GKS = 3
+        Using Dialog As New frmKollegstufenFächer(Alte)
+            Dim Zeilen As ListView = Element(Of ListView)(Dialog, "lsvGrundKurs")
+            Dialog.Show()
+            Warte()
+            MitAntwort(Sub() Klicke(Dialog, "cmdHinzufügen"), {DialogResult.OK}, Sub(D) Element(Of ComboBox)(D, "cmbFach").Text = "Mathematik")
+            Warte()
+            Assert.Equal({"Englisch|3|X|X||0|0", "Mathematik|4|X|X||4|2"}, Zeilen.Items.Cast(Of ListViewItem).Select(Function(Zeile) String.Join("|", Zeile.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(T) T.Text)) & "|" & Zeile.Group.Tag.ToString))
+            Klicke(Dialog, "cmdEntfernen")
+            Klicke(Dialog, "cmdEntfernen")
+            Warte()
+            Assert.Equal(String.Format("Wochenstunden:{0}K12: 10{0}K13: 10{0}Gesamt:40", Environment.NewLine), Element(Of Label)(Dialog, "lblStunden").Text)
+        End Using
     End Sub
 
     <Fact>

@@ -163,6 +163,7 @@ Public Class clsKollegFächer
     Public Function GetGesamtPunkte(ByVal Bis As Date) As GesamtPunkte
         Dim VollePunktzahlHalbjahre(Count - 1) As List(Of Short) 'Liste mit den Indexen der eingebrachten Halbjahre
         Dim LK_Block_Durchschnitt As Boolean
+        Dim Facharbeit As Short = -1, EchteFacharbeit As Boolean 'Punkte der einen gezählten Facharbeit, True sobald sie eine echte Note ist
         Dim GesamtZwischenPunkte As New List(Of Short)
         Dim GesamtZwischenTexte As New List(Of String)
         Dim Gesamtpunkte As Short
@@ -170,6 +171,8 @@ Public Class clsKollegFächer
         Dim Haljahrespunkte(Count - 1, 5) As Short
         For i = 0 To Count - 1
             For j = 0 To 5
+                'Halbjahre, die das Fach nicht belegt, bleiben -1 und gehen in keine Hochrechnung ein
+                If (fFach(i).Wahl = "A" AndAlso (j = 2 OrElse j = 3)) OrElse (fFach(i).Wahl = "B" AndAlso j < 2) Then Haljahrespunkte(i, j) = -1 : Continue For
                 Haljahrespunkte(i, j) = fFach(i).HalbjahrNoten(j).GetDurchschnitt(Bis)
                 If Haljahrespunkte(i, j) = -1 Then
                     If j > 0 Then
@@ -205,22 +208,17 @@ Public Class clsKollegFächer
             VollePunktzahlHalbjahre(i) = New List(Of Short)
 
             Select Case fFach(i).Wahl
-                Case "A"
-                    Haljahrespunkte(i, 2) = -1
-                    Haljahrespunkte(i, 3) = -1
-                Case "B"
-                    Haljahrespunkte(i, 0) = -1
-                    Haljahrespunkte(i, 1) = -1
-            End Select
-
-            Select Case fFach(i).Wahl
                 Case "L"c
                     Haljahrespunkte(i, 3) /= 2
                     For j = 0 To 2
                         Gesamtpunkte += Haljahrespunkte(i, j)
                     Next j
                     Gesamtpunkte += Haljahrespunkte(i, 3)
-                    If Haljahrespunkte(i, 4) > -1 Then Gesamtpunkte += Haljahrespunkte(i, 4)
+                    'Nur eine Facharbeit zählt: die erste echte, sonst die hochgerechnete
+                    If Haljahrespunkte(i, 4) > -1 AndAlso Not EchteFacharbeit Then
+                        EchteFacharbeit = fFach(i).HalbjahrNoten(4).GetDurchschnitt(Bis) > -1
+                        If EchteFacharbeit OrElse Facharbeit = -1 Then Facharbeit = Haljahrespunkte(i, 4)
+                    End If
                     Gesamtpunkte += Haljahrespunkte(i, 5)
 
                 Case "C"c, "S"c
@@ -253,6 +251,7 @@ Public Class clsKollegFächer
                     Next j
             End Select
         Next i
+        If Facharbeit > -1 Then Gesamtpunkte += Facharbeit
         If GesamtZwischenPunkte.Count > 0 Then
             Dim Indexe As String()
             Dim Punkte() As Short = GesamtZwischenPunkte.ToArray
