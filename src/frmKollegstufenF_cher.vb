@@ -172,6 +172,7 @@ Public Class frmKollegstufenFächer
                     End If
                 End If
             End If
+            StundenAnzeigen()
             Fach = Nothing
         End If
     End Sub

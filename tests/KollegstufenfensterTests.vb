@@ -79,6 +79,7 @@ Public Class KollegstufenfensterTests
             MitAntwort(Sub() Klicke(Dialog, "cmdHinzufügen"), {DialogResult.OK}, Sub(D) Element(Of ComboBox)(D, "cmbFach").Text = "Mathematik")
             Warte()
             Assert.Equal({"Englisch|3|X|X||0|0", "Mathematik|4|X|X||4|2"}, Zeilen.Items.Cast(Of ListViewItem).Select(Function(Zeile) String.Join("|", Zeile.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(T) T.Text)) & "|" & Zeile.Group.Tag.ToString))
+            Assert.Equal(String.Format("Wochenstunden:{0}K12: 17{0}K13: 17{0}Gesamt:68", Environment.NewLine), Element(Of Label)(Dialog, "lblStunden").Text)
             Klicke(Dialog, "cmdEntfernen")
             Klicke(Dialog, "cmdEntfernen")
             Warte()
