@@ -129,6 +129,9 @@ Public Class frmKollegstufenFächer
                 d.Group = lsvGrundKurs.Groups(0)
                 d.Selected = True
                 d.EnsureVisible()
+                ' The panel shows the new, empty row first, so each catalogue value changes a control
+                ' and reaches the row.
+                tmrFächer_Tick(sender, e)
                 cmbFach.SelectedIndex = cmbFach.Items.IndexOf(Fach)
                 cmbFach_SelectedIndexChanged(sender, e)
             End If

@@ -69,17 +69,21 @@ Public Class KollegstufenfensterTests
             Assert.Equal(Leistungskurse.Items.Count, Element(Of ComboBox)(Dialog, "cmbLK2").Items.Count)
         End Using
 
-        ' A subject added while another row is chosen keeps its name and takes its values from the catalogue.
+        ' A subject added while another row is chosen keeps its name and takes its values from the catalogue, also
+        ' those that the chosen row shows already.
         Dim Alte As New clsKollegFächer
-        Kollegfach(Alte, "Englisch", "X"c).GKS = 3
+        With Kollegfach(Alte, "Englisch", "X"c, 4)
+            .GKS = 4
+            .Feld = 2
+        End With
         Using Dialog As New frmKollegstufenFächer(Alte)
             Dim Zeilen As ListView = Element(Of ListView)(Dialog, "lsvGrundKurs")
             Dialog.Show()
             Warte()
             MitAntwort(Sub() Klicke(Dialog, "cmdHinzufügen"), {DialogResult.OK}, Sub(D) Element(Of ComboBox)(D, "cmbFach").Text = "Mathematik")
             Warte()
-            Assert.Equal({"Englisch|3|X|X||0|0", "Mathematik|4|X|X||4|2"}, Zeilen.Items.Cast(Of ListViewItem).Select(Function(Zeile) String.Join("|", Zeile.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(T) T.Text)) & "|" & Zeile.Group.Tag.ToString))
-            Assert.Equal(String.Format("Wochenstunden:{0}K12: 17{0}K13: 17{0}Gesamt:68", Environment.NewLine), Element(Of Label)(Dialog, "lblStunden").Text)
+            Assert.Equal({"Englisch|4|X|X||4|2", "Mathematik|4|X|X||4|2"}, Zeilen.Items.Cast(Of ListViewItem).Select(Function(Zeile) String.Join("|", Zeile.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(T) T.Text)) & "|" & Zeile.Group.Tag.ToString))
+            Assert.Equal(String.Format("Wochenstunden:{0}K12: 18{0}K13: 18{0}Gesamt:72", Environment.NewLine), Element(Of Label)(Dialog, "lblStunden").Text)
             Klicke(Dialog, "cmdEntfernen")
             Klicke(Dialog, "cmdEntfernen")
             Warte()
