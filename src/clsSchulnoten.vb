@@ -90,9 +90,9 @@ Public Class clsSchulnoten
         Me.Gespeichert = True
     End Sub
     Public Sub Speichern()
-        Dim File As FileStream = New FileStream(SpeicherungsPfad & Me.Benutzer & ".snt", FileMode.Create)
         Dim Rijndael As RijndaelManaged = New RijndaelManaged
         Dim Verschlüsseler As ICryptoTransform = Rijndael.CreateEncryptor(Encoding.ASCII.GetBytes(Me.Passwort + "KEY_PADDING_PLACEHOLDER_32_CHARS".Substring(0, 32 - Me.Passwort.Length)), Encoding.ASCII.GetBytes("IV_PLACEHOLDER16"))
+        Dim File As FileStream = New FileStream(SpeicherungsPfad & Me.Benutzer & ".snt", FileMode.Create)
         Dim Neuer_Stream As CryptoStream = New CryptoStream(File, Verschlüsseler, CryptoStreamMode.Write)
         Dim Schreibe As StreamWriter = New StreamWriter(Neuer_Stream, System.Text.Encoding.UTF8)
         Schreibe.WriteLine(1)
@@ -345,6 +345,7 @@ Public Class clsFächer
         Dim D As Single
         Dim ND As Single = 0
         Dim F As clsFach
+        If fFach Is Nothing = True Then Return 0
         For Each F In fFach
             D = F.GetDurchschnitt
             If D <> 0 Then

@@ -47,8 +47,10 @@ Public Class frmAnmelden
         If MessageBox.Show("Wollen Sie den Benutzer " & BName & " wirklich löschen?", "Benutzer löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
             Dim k As New clsSchulnoten
             If k.Öffnen(BName, txtPasswort.Text) Then 'Passwort stimmt
+                File.Delete(SpeicherungsPfad & BName & ".snt.del")
                 File.Move(SpeicherungsPfad & BName & ".snt", SpeicherungsPfad & BName & ".snt.del")
                 Try
+                    File.Delete(SpeicherungsPfad & BName & ".knt.del")
                     File.Move(SpeicherungsPfad & BName & ".knt", SpeicherungsPfad & BName & ".knt.del")
                 Catch
                 End Try
@@ -211,9 +213,9 @@ Public Class frmAnmelden
             Dim Inhalt As String = Reader.ReadToEnd
             Reader.Close()
 
-            Dim FStr As New FileStream(Datei, FileMode.Create)
             Dim Cryp As New RijndaelManaged
             Dim Ench As ICryptoTransform = Cryp.CreateEncryptor(System.Text.Encoding.ASCII.GetBytes(PasswortNeu & "KEY_PADDING_PLACEHOLDER_32_CHARS".Substring(0, 32 - PasswortNeu.Length)), System.Text.Encoding.ASCII.GetBytes("IV_PLACEHOLDER16"))
+            Dim FStr As New FileStream(Datei, FileMode.Create)
             Dim CW As New CryptoStream(FStr, Ench, CryptoStreamMode.Write)
             Dim Writer As New StreamWriter(CW, System.Text.Encoding.UTF8)
             Writer.WriteLine(Inhalt)

@@ -321,6 +321,7 @@ Public Class frmHaupt
                         ' Restarts the selection timer so the exam group is shown or hidden to
                         ' match the new Hauptfach setting.
                         lsvFächer_SelectedIndexChanged(sender, e)
+                        StatistikAnzeigen()
                         Datei.Gespeichert = False
                     End If
                 End If
@@ -815,6 +816,7 @@ Public Class frmHaupt
             ' Called directly so the detail panes are refreshed or disabled even when no subject
             ' remains.
             lsvFächer_SelectedIndexChanged(sender, e)
+            StatistikAnzeigen()
             Datei.Gespeichert = False
         End If
     End Sub

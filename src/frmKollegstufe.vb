@@ -501,10 +501,9 @@ Public Class frmKollegstufe
                         Me.ZeigeStatistik()
                         Me.ZeigeHalbjahresdurchschnitt()
 
-                        erpKollegstufe.SetError(txtPunkte, "")
-
                         KollegGespeichert = False
                     End If
+                    erpKollegstufe.SetError(txtPunkte, "")
                 End With
             Else
                 erpKollegstufe.SetError(txtPunkte, "Punkte müssen zwischen 0 und 15 liegen")
@@ -737,6 +736,7 @@ Public Class frmKollegstufe
                 KollegstufenFächer.GetSpeicherungXML.Save(.FileName)
             End If
         End With
+        Dialog.Dispose()
 
     End Sub
 

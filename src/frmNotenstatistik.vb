@@ -49,10 +49,10 @@ Public Class frmNotenstatistik
             Me.cmbJahr.Items.Add(Jahrgänge(n).Jahrgang.ToString & "/" & (Jahrgänge(n).Jahrgang + 1).ToString)
         Next
 
-        ' Combo index 0 is "Alle Jahrgänge", so year n sits at n + 1; a passed index above the
-        ' item count falls back to the last entry. Setting the index raises
+        ' Combo index 0 is "Alle Jahrgänge", so year n sits at n + 1; a passed index past the
+        ' last year falls back to the last entry. Setting the index raises
         ' cmbJahr_SelectedIndexChanged, which fills cmbFach and draws the chart.
-        If GewähltesJahrIndex > Me.cmbJahr.Items.Count Then
+        If GewähltesJahrIndex + 1 >= Me.cmbJahr.Items.Count Then
             Me.cmbJahr.SelectedIndex = Me.cmbJahr.Items.Count - 1
         Else
             Me.cmbJahr.SelectedIndex = GewähltesJahrIndex + 1

@@ -61,7 +61,7 @@ Public Class frmNotenverteilungImJahr
 
         ' Combo index is the year index plus one because of the leading "Alle Jahrgänge" entry, so
         ' -1 selects all years.
-        If GewähltesJahrIndex > cmbJahr.Items.Count Then
+        If GewähltesJahrIndex + 1 >= cmbJahr.Items.Count Then
             cmbJahr.SelectedIndex = cmbJahr.Items.Count - 1
         Else
             ' This raises cmbJahr_SelectedIndexChanged, which fills cmbFach and paints. The labels

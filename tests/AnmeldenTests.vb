@@ -74,10 +74,13 @@ Public Class AnmeldenTests
     <Fact>
     Public Sub PasswortÄndernVerschlüsseltBeideDateienNeu()
         LegeBenutzerAn("Anna", "alt")
+        Dim Lang As New String("x"c, 33)
         Using Anmelden As frmAnmelden = Anmeldefenster()
             Klicke(Anmelden, "cmdPasswortÄndern")
             Assert.Equal({"Falsches Passwort."}, Klick(Anmelden, "cmdÄndern", "txtAltesPasswort", "falsch", "txtNeuesPasswort", "neu", "txtNeuesPasswortWiederholen", "neu"))
             Assert.Equal({"Die Eingegebenen Passwörter stimmen nicht überein."}, Klick(Anmelden, "cmdÄndern", "txtAltesPasswort", "alt", "txtNeuesPasswort", "neu", "txtNeuesPasswortWiederholen", "neo"))
+            ' A password that gives no key (over 32 characters, which the boxes only stop when typed): the files stay as they were.
+            Assert.Equal({"Fehler beim Passwort Ändern"}, Klick(Anmelden, "cmdÄndern", "txtAltesPasswort", "alt", "txtNeuesPasswort", Lang, "txtNeuesPasswortWiederholen", Lang))
             Assert.Equal(New String() {}, Klick(Anmelden, "cmdÄndern", "txtAltesPasswort", "alt", "txtNeuesPasswort", "neu", "txtNeuesPasswortWiederholen", "neu"))
         End Using
         Assert.False(New clsSchulnoten().Öffnen("Anna", "alt"))
@@ -99,5 +102,11 @@ Public Class AnmeldenTests
             Assert.Equal({"Anna.knt.del", "Anna.snt.del"}, IO.Directory.GetFiles(SpeicherungsPfad).Select(AddressOf IO.Path.GetFileName).OrderBy(Function(D) D))
             Assert.Empty(Element(Of ComboBox)(Anmelden, "cmbBenutzer").Items)
         End Using
+        ' A user of the same name deleted again replaces the files deleted before.
+        LegeBenutzerAn("Anna", "neu")
+        Using Anmelden As frmAnmelden = Anmeldefenster()
+            Assert.Equal({"Wollen Sie den Benutzer Anna wirklich löschen?"}, Klick(Anmelden, "cmdBenutzerLöschen", "txtPasswort", "neu"))
+        End Using
+        Assert.Equal({"Anna.knt.del", "Anna.snt.del"}, IO.Directory.GetFiles(SpeicherungsPfad).Select(AddressOf IO.Path.GetFileName).OrderBy(Function(D) D))
     End Sub
 End Class

@@ -110,5 +110,10 @@ Public Class KollegstufeTests
             Assert.Equal("11 Colloquium True " & New Date(2026, 5, 12).ToString, String.Join(" ", .HalbjahrNoten(5).Noten(0).Punkte, .HalbjahrNoten(5).Noten(0).Beschreibung, .HalbjahrNoten(5).Noten(0).IstMündlich, .HalbjahrNoten(5).Noten(0).Datum))
         End With
         Assert.False(New clsKollegstufe().Öffnen("Anna", "falsch"))
+        ' A password that gives no key (over 32 characters) leaves the saved file as it was.
+        Dim Lang As New clsKollegstufe
+        Assert.False(Lang.Öffnen("Anna", New String("x"c, 33)))
+        Assert.ThrowsAny(Of ArgumentException)(Sub() Lang.Speichern())
+        Assert.True(New clsKollegstufe().Öffnen("Anna", "geheim"))
     End Sub
 End Class

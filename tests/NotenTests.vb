@@ -18,6 +18,7 @@ Public Class NotenTests
         Fächer.Add(New clsFach With {.Name = "Ohne Noten"})
         Fächer.Add(Ohne)
         Assert.Equal(4.25F, Fächer.GetDurchschnitt)
+        Assert.Equal(0F, New clsFächer().GetDurchschnitt)
     End Sub
 
     <Fact>

@@ -31,5 +31,9 @@ Public Class SpeicherungTests
         End With
 
         Assert.False(New clsSchulnoten().Öffnen("Anna", "falsch"))
+        ' A password that gives no key (over 32 characters) leaves the saved file as it was.
+        Datei.Passwort = New String("x"c, 33)
+        Assert.ThrowsAny(Of ArgumentException)(Sub() Datei.Speichern())
+        Assert.True(New clsSchulnoten().Öffnen("Anna", "geheim"))
     End Sub
 End Class

@@ -101,11 +101,11 @@ Public Class clsKollegstufe
     End Function
 
     Public Sub Speichern()
-        Dim File As New System.IO.FileStream(SpeicherungsPfad & Benutzer & ".knt", IO.FileMode.Create)
         Dim Algo As New System.Security.Cryptography.RijndaelManaged
         Dim CryptoTrans As System.Security.Cryptography.ICryptoTransform = _
             Algo.CreateEncryptor(System.Text.ASCIIEncoding.ASCII.GetBytes(Passwort & "KEY_PADDING_PLACEHOLDER_32_CHARS".Substring(0, 32 - Passwort.Length)), _
             System.Text.ASCIIEncoding.ASCII.GetBytes("IV_PLACEHOLDER16"))
+        Dim File As New System.IO.FileStream(SpeicherungsPfad & Benutzer & ".knt", IO.FileMode.Create)
         Dim CS As New System.Security.Cryptography.CryptoStream(File, CryptoTrans, Security.Cryptography.CryptoStreamMode.Write)
         Dim SW As New IO.StreamWriter(CS, System.Text.Encoding.UTF8)
         SW.WriteLine(1)
