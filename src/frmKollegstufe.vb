@@ -1,5 +1,4 @@
 Imports Schulnoten.Kollegstufe
-Imports ValdaVio.XML.XmlStream
 Imports System.Windows.Forms
 Imports System.ComponentModel
 Imports ValdaVio.UpdateLib
