@@ -38,10 +38,10 @@ Public Class clsSchulnoten
                 Dim Rijndael As RijndaelManaged = New RijndaelManaged
                 Dim Entschlüsseler As ICryptoTransform = Rijndael.CreateDecryptor(Encoding.ASCII.GetBytes(Passwort + "KEY_PADDING_PLACEHOLDER_32_CHARS".Substring(0, 32 - Passwort.Length)), Encoding.ASCII.GetBytes("IV_PLACEHOLDER16"))
                 Dim Neuer_Stream As CryptoStream = New CryptoStream(File, Entschlüsseler, CryptoStreamMode.Read)
-                Dim Liesen As StreamReader = New StreamReader(Neuer_Stream, True)
-                Dim CryptoVersion As String = Liesen.ReadLine()
-                Dim V2File As String = Liesen.ReadToEnd
-                Liesen.Close()
+                Dim Leser As StreamReader = New StreamReader(Neuer_Stream, True)
+                Dim CryptoVersion As String = Leser.ReadLine()
+                Dim V2File As String = Leser.ReadToEnd
+                Leser.Close()
                 Dim D As New XmlDocument
                 D.XmlResolver = Nothing
                 D.LoadXml(V2File)

@@ -168,39 +168,39 @@ Public Class clsKollegFächer
         Dim GesamtZwischenTexte As New List(Of String)
         Dim Gesamtpunkte As Short
         Dim GesamtAnzahlHalbjahre As Integer
-        Dim Haljahrespunkte(Count - 1, 5) As Short
+        Dim Halbjahrespunkte(Count - 1, 5) As Short
         For i = 0 To Count - 1
             For j = 0 To 5
                 'Halbjahre, die das Fach nicht belegt, bleiben -1 und gehen in keine Hochrechnung ein
-                If (fFach(i).Wahl = "A" AndAlso (j = 2 OrElse j = 3)) OrElse (fFach(i).Wahl = "B" AndAlso j < 2) Then Haljahrespunkte(i, j) = -1 : Continue For
-                Haljahrespunkte(i, j) = fFach(i).HalbjahrNoten(j).GetDurchschnitt(Bis)
-                If Haljahrespunkte(i, j) = -1 Then
+                If (fFach(i).Wahl = "A" AndAlso (j = 2 OrElse j = 3)) OrElse (fFach(i).Wahl = "B" AndAlso j < 2) Then Halbjahrespunkte(i, j) = -1 : Continue For
+                Halbjahrespunkte(i, j) = fFach(i).HalbjahrNoten(j).GetDurchschnitt(Bis)
+                If Halbjahrespunkte(i, j) = -1 Then
                     If j > 0 Then
                         If j <> 4 OrElse (fFach(i).Wahl = "L" AndAlso Not LK_Block_Durchschnitt) Then
                             Dim Ct As Short = 0
-                            Haljahrespunkte(i, j) = 0
+                            Halbjahrespunkte(i, j) = 0
                             For k = 0 To j - 1
-                                If Haljahrespunkte(i, k) > -1 Then
-                                    Haljahrespunkte(i, j) += Haljahrespunkte(i, k)
+                                If Halbjahrespunkte(i, k) > -1 Then
+                                    Halbjahrespunkte(i, j) += Halbjahrespunkte(i, k)
                                     Ct += 1
                                 End If
                             Next k
                             If Ct > 0 Then
-                                Haljahrespunkte(i, j) \= Ct
+                                Halbjahrespunkte(i, j) \= Ct
                             Else
-                                Haljahrespunkte(i, j) = 0
+                                Halbjahrespunkte(i, j) = 0
                             End If
                             If j = 4 Then LK_Block_Durchschnitt = True
                         End If
                         If j = 5 Then
                             If fFach(i).Wahl <> "L" Then
-                                Haljahrespunkte(i, j) *= 4
+                                Halbjahrespunkte(i, j) *= 4
                             Else
-                                Haljahrespunkte(i, j) *= 2
+                                Halbjahrespunkte(i, j) *= 2
                             End If
                         End If
                     Else
-                        Haljahrespunkte(i, j) = 0
+                        Halbjahrespunkte(i, j) = 0
                     End If
                 End If
             Next j
@@ -209,30 +209,30 @@ Public Class clsKollegFächer
 
             Select Case fFach(i).Wahl
                 Case "L"c
-                    Haljahrespunkte(i, 3) /= 2
+                    Halbjahrespunkte(i, 3) /= 2
                     For j = 0 To 2
-                        Gesamtpunkte += Haljahrespunkte(i, j)
+                        Gesamtpunkte += Halbjahrespunkte(i, j)
                     Next j
-                    Gesamtpunkte += Haljahrespunkte(i, 3)
+                    Gesamtpunkte += Halbjahrespunkte(i, 3)
                     'Nur eine Facharbeit zählt: die erste echte, sonst die hochgerechnete
-                    If Haljahrespunkte(i, 4) > -1 AndAlso Not EchteFacharbeit Then
+                    If Halbjahrespunkte(i, 4) > -1 AndAlso Not EchteFacharbeit Then
                         EchteFacharbeit = fFach(i).HalbjahrNoten(4).GetDurchschnitt(Bis) > -1
-                        If EchteFacharbeit OrElse Facharbeit = -1 Then Facharbeit = Haljahrespunkte(i, 4)
+                        If EchteFacharbeit OrElse Facharbeit = -1 Then Facharbeit = Halbjahrespunkte(i, 4)
                     End If
-                    Gesamtpunkte += Haljahrespunkte(i, 5)
+                    Gesamtpunkte += Halbjahrespunkte(i, 5)
 
                 Case "C"c, "S"c
                     For j = 0 To 2
-                        Gesamtpunkte += Haljahrespunkte(i, j)
+                        Gesamtpunkte += Halbjahrespunkte(i, j)
                         VollePunktzahlHalbjahre(i).Add(CShort(j))
                     Next j
                     GesamtAnzahlHalbjahre += 3
-                    Gesamtpunkte += Haljahrespunkte(i, 5) + Haljahrespunkte(i, 3)
+                    Gesamtpunkte += Halbjahrespunkte(i, 5) + Halbjahrespunkte(i, 3)
                 Case Else
                     Dim J2(3) As Short
                     Dim Indizes(3) As Short
                     For j = 0 To 3
-                        J2(j) = Haljahrespunkte(i, j)
+                        J2(j) = Halbjahrespunkte(i, j)
                         Indizes(j) = CShort(j)
                     Next j
                     Array.Sort(Of Short, Short)(J2, Indizes)
@@ -272,7 +272,7 @@ Public Class clsKollegFächer
         Dim Ergebnis As GesamtPunkte
         Ergebnis.EingebrachteHalbjahre = VollePunktzahlHalbjahre
         Ergebnis.GesamtPunktzahl = Gesamtpunkte
-        Ergebnis.HalbjahresLeistungen = Haljahrespunkte
+        Ergebnis.HalbjahresLeistungen = Halbjahrespunkte
         Return Ergebnis
     End Function
 
