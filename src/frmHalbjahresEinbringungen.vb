@@ -8,10 +8,10 @@ Public Class frmHalbjahresEinbringungen
         InitializeComponent()
 
 
-        Dim GrundkursPunkte, LeistungkursPunkte, AbiturPunkte As Int16
+        Dim GrundkursPunkte, LeistungskursPunkte, AbiturPunkte As Int16
         ' True once a real (not projected) term paper grade has been counted. Only one term paper
         ' counts in total.
-        Dim LeistungsKurse As Boolean = False
+        Dim EchteFacharbeit As Boolean = False
         ' Row whose projected term paper is counted for now, or -1 if none. It matches the
         ' ListView item index because one item is added per subject, in order.
         Dim FacharbeitIndex As Integer = -1
@@ -21,7 +21,7 @@ Public Class frmHalbjahresEinbringungen
 
         For I As Integer = 0 To Fächer.Count - 1
 
-            Dim LK_Punkte As Int16 = 0
+            Dim FachPunkte As Int16 = 0
 
             With Fächer.Item(I)
 
@@ -57,7 +57,7 @@ Public Class frmHalbjahresEinbringungen
                         If Punkte.HalbjahresLeistungen(I, J) > -1 Then
 
                             If J = 4 Then
-                                If Not LeistungsKurse Then
+                                If Not EchteFacharbeit Then
                                     If Not Punkte_halbjahr = -1 Then
 
                                         ' A real grade replaces the provisional projected one.
@@ -67,18 +67,18 @@ Public Class frmHalbjahresEinbringungen
                                             lsvFächerHalbjahre.Items.Item(FacharbeitIndex).SubItems(5).BackColor = lsvItem.BackColor
 
                                             lsvFächerHalbjahre.Items.Item(FacharbeitIndex).SubItems(7).Text = (CInt(lsvFächerHalbjahre.Items.Item(FacharbeitIndex).SubItems(7).Text) - Punkte.HalbjahresLeistungen(FacharbeitIndex, J)).ToString
-                                            LeistungkursPunkte -= Punkte.HalbjahresLeistungen(FacharbeitIndex, J)
+                                            LeistungskursPunkte -= Punkte.HalbjahresLeistungen(FacharbeitIndex, J)
                                         End If
 
-                                        LK_Punkte += Punkte.HalbjahresLeistungen(I, J)
+                                        FachPunkte += Punkte.HalbjahresLeistungen(I, J)
                                         PunkteSubItem.BackColor = lblLeistungskurse.BackColor
-                                        LeistungkursPunkte += Punkte.HalbjahresLeistungen(I, J)
-                                        LeistungsKurse = True
+                                        LeistungskursPunkte += Punkte.HalbjahresLeistungen(I, J)
+                                        EchteFacharbeit = True
 
                                     ElseIf FacharbeitIndex = -1 Then
-                                        LK_Punkte += Punkte.HalbjahresLeistungen(I, J)
+                                        FachPunkte += Punkte.HalbjahresLeistungen(I, J)
                                         PunkteSubItem.BackColor = lblLeistungskurse.BackColor
-                                        LeistungkursPunkte += Punkte.HalbjahresLeistungen(I, J)
+                                        LeistungskursPunkte += Punkte.HalbjahresLeistungen(I, J)
 
                                         FacharbeitIndex = I
                                     End If
@@ -88,13 +88,13 @@ Public Class frmHalbjahresEinbringungen
                                     PunkteSubItem.Text = ""
                                 End If
                             ElseIf J <= 2 Then
-                                LK_Punkte += Punkte.HalbjahresLeistungen(I, J)
+                                FachPunkte += Punkte.HalbjahresLeistungen(I, J)
                                 PunkteSubItem.BackColor = lblLeistungskurse.BackColor
-                                LeistungkursPunkte += Punkte.HalbjahresLeistungen(I, J)
+                                LeistungskursPunkte += Punkte.HalbjahresLeistungen(I, J)
                             Else
                                 ' Semester 4 and the exam of an advanced course count toward the
                                 ' exam points.
-                                LK_Punkte += Punkte.HalbjahresLeistungen(I, J)
+                                FachPunkte += Punkte.HalbjahresLeistungen(I, J)
                                 PunkteSubItem.BackColor = lblAbi.BackColor
                                 AbiturPunkte += Punkte.HalbjahresLeistungen(I, J)
                             End If
@@ -105,7 +105,7 @@ Public Class frmHalbjahresEinbringungen
 
                         If Punkte.EingebrachteHalbjahre(I).Contains(J) Then
                             PunkteSubItem.BackColor = lblGrundkurse.BackColor
-                            LK_Punkte += Punkte.HalbjahresLeistungen(I, J)
+                            FachPunkte += Punkte.HalbjahresLeistungen(I, J)
                             GrundkursPunkte += Punkte.HalbjahresLeistungen(I, J)
                         ElseIf J = 3 OrElse J = 5 Then
 
@@ -113,7 +113,7 @@ Public Class frmHalbjahresEinbringungen
                             ' for choices "C" and "S". Other subjects get the exam cell blanked.
                             If CType(Fächer(I).Wahl, String) = "C" OrElse CType(Fächer(I).Wahl, String) = "S" Then
                                 PunkteSubItem.BackColor = lblAbi.BackColor
-                                LK_Punkte += Punkte.HalbjahresLeistungen(I, J)
+                                FachPunkte += Punkte.HalbjahresLeistungen(I, J)
                                 AbiturPunkte += Punkte.HalbjahresLeistungen(I, J)
 
                             ElseIf J = 5 Then
@@ -127,7 +127,7 @@ Public Class frmHalbjahresEinbringungen
 
                 Next
 
-                lsvItem.SubItems.Add(LK_Punkte.ToString)
+                lsvItem.SubItems.Add(FachPunkte.ToString)
                 lsvFächerHalbjahre.Items.Add(lsvItem)
 
 
@@ -137,11 +137,11 @@ Public Class frmHalbjahresEinbringungen
 
         ' 330 is 22 semesters at 15 points each.
         lblGrundkurse.Text = GrundkursPunkte.ToString & " / 330"
-        lblLeistungskurse.Text = LeistungkursPunkte.ToString & " / 210"
+        lblLeistungskurse.Text = LeistungskursPunkte.ToString & " / 210"
         lblAbi.Text = AbiturPunkte.ToString & " / 300"
 
         ' 840 = 330 + 210 + 300.
-        lblGesamt.Text = CType(GrundkursPunkte + LeistungkursPunkte + AbiturPunkte, String) & " / 840  (" & Kollegstufe.clsKollegFächer.GetAbiNote(CType(GrundkursPunkte + LeistungkursPunkte + AbiturPunkte, Int16)) & ")"
+        lblGesamt.Text = CType(GrundkursPunkte + LeistungskursPunkte + AbiturPunkte, String) & " / 840  (" & Kollegstufe.clsKollegFächer.GetAbiNote(CType(GrundkursPunkte + LeistungskursPunkte + AbiturPunkte, Int16)) & ")"
 
         ' Ends the list just above the totals panel so the two don't overlap.
         lsvFächerHalbjahre.Height = tlpGesamtPunkte.Top - lsvFächerHalbjahre.Top - lsvFächerHalbjahre.Margin.Bottom

@@ -4,7 +4,7 @@ Imports System.ComponentModel
 Imports ValdaVio.UpdateLib
 
 Public Class frmKollegstufe
-    Dim KollegstufenFächer As clsKollegstufe
+    Dim Datei As clsKollegstufe
     Dim inKollegGespeichert As Boolean
     Dim NotenArtIndex As Short
 
@@ -12,9 +12,9 @@ Public Class frmKollegstufe
     Dim NotenIndex As Integer = -1
     Dim NichtsMachen As Boolean
 
-    Public Sub New(ByVal KollegstufenFächer As clsKollegstufe)
+    Public Sub New(ByVal Datei As clsKollegstufe)
         InitializeComponent()
-        Me.KollegstufenFächer = KollegstufenFächer
+        Me.Datei = Datei
         AddHandler ProgrammUpdate.Neustarten, AddressOf ProgrammUpdate_Neustarten
         KollegGespeichert = True
         Aktualisieren()
@@ -49,7 +49,7 @@ Public Class frmKollegstufe
     End Sub
 
     Private Sub cmdFächerBearbeiten_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFächerBearbeiten.Click
-        Using Fächer As New frmKollegstufenFächer(KollegstufenFächer.Fächer)
+        Using Fächer As New frmKollegstufenFächer(Datei.Fächer)
             If Fächer.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Me.Aktualisieren()
                 KollegGespeichert = False
@@ -67,15 +67,15 @@ Public Class frmKollegstufe
         lsvFächer.BeginUpdate()
 
         lsvFächer.Items.Clear()
-        For Anzahl As Integer = 0 To KollegstufenFächer.Fächer.Count - 1
-            lvi = lsvFächer.Items.Add(KollegstufenFächer.Fächer(Anzahl).Name)
+        For Anzahl As Integer = 0 To Datei.Fächer.Count - 1
+            lvi = lsvFächer.Items.Add(Datei.Fächer(Anzahl).Name)
             ' This is a placeholder for the average column, which ZeigeStatistik fills.
             lvi.SubItems.Add("")
             ' The row Name holds the subject index. tmrFächer_Tick and ZeigeStatistik look rows up
             ' by it, since grouping changes the display order.
             lvi.Name = Anzahl.ToString
 
-            If KollegstufenFächer.Fächer(Anzahl).Wahl = "L"c Then
+            If Datei.Fächer(Anzahl).Wahl = "L"c Then
                 lvi.Group = lsvFächer.Groups(0)
             Else
                 lvi.Group = lsvFächer.Groups(1)
@@ -94,7 +94,7 @@ Public Class frmKollegstufe
 
         Me.lsvFächer.EndUpdate()
 
-        txtAnfangsjahr.Text = KollegstufenFächer.Anfangsjahr.ToString
+        txtAnfangsjahr.Text = Datei.Anfangsjahr.ToString
         ZeigeStatistik()
     End Sub
 
@@ -102,22 +102,22 @@ Public Class frmKollegstufe
         Dim Datum() As DateTime = Nothing
         Dim DatumFach() As Integer = Nothing
 
-        Dim AusstehendeNoten(KollegstufenFächer.Fächer.Count - 1) As Integer
+        Dim AusstehendeNoten(Datei.Fächer.Count - 1) As Integer
 
         'Alle Daten nach Fächern durchgehen und schauen ob Note -1 vorhanden, wenn ja, 
         'dann als ausstehende Arbeiten ueberpruefen
         'ab dem aktuellen Datum (<Now) oder ohne
-        For CountFacher As Integer = 0 To KollegstufenFächer.Fächer.Count - 1
-            For CountHalbjahr As Integer = 0 To KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten.Length - 1
+        For CountFacher As Integer = 0 To Datei.Fächer.Count - 1
+            For CountHalbjahr As Integer = 0 To Datei.Fächer(CountFacher).HalbjahrNoten.Length - 1
 
-                For CountNote As Integer = 0 To KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten(CountHalbjahr).Count - 1
+                For CountNote As Integer = 0 To Datei.Fächer(CountFacher).HalbjahrNoten(CountHalbjahr).Count - 1
 
                     ' A note with -1 points is a test without a result. A date already past counts
                     ' it as outstanding for that subject; a later date lists it under the next
                     ' tests.
-                    If KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten(CountHalbjahr)(CountNote).Punkte = -1 Then
+                    If Datei.Fächer(CountFacher).HalbjahrNoten(CountHalbjahr)(CountNote).Punkte = -1 Then
 
-                        If KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten(CountHalbjahr)(CountNote).Datum < Now Then
+                        If Datei.Fächer(CountFacher).HalbjahrNoten(CountHalbjahr)(CountNote).Datum < Now Then
                             AusstehendeNoten(CountFacher) += 1
                         Else
                             ' Datum stays Nothing while there are no upcoming tests; the label
@@ -130,7 +130,7 @@ Public Class frmKollegstufe
                                 ReDim Preserve DatumFach(DatumFach.GetUpperBound(0) + 1)
                             End If
 
-                            Datum(Datum.GetUpperBound(0)) = KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten(CountHalbjahr)(CountNote).Datum
+                            Datum(Datum.GetUpperBound(0)) = Datei.Fächer(CountFacher).HalbjahrNoten(CountHalbjahr)(CountNote).Datum
                             DatumFach(DatumFach.GetUpperBound(0)) = CountFacher
                         End If
                     End If
@@ -147,16 +147,16 @@ Public Class frmKollegstufe
             Array.Sort(Datum, DatumFach)
 
             For CountDatum As Integer = 0 To Datum.GetUpperBound(0)
-                Me.lblStatistik.Text &= KollegstufenFächer.Fächer(DatumFach(CountDatum)).Name & " (" & Datum(CountDatum).ToShortDateString() & "), "
+                Me.lblStatistik.Text &= Datei.Fächer(DatumFach(CountDatum)).Name & " (" & Datum(CountDatum).ToShortDateString() & "), "
             Next
 
             Me.lblStatistik.Text &= Environment.NewLine
         End If
 
         Me.lblStatistik.Text &= "Ausstehende Arbeiten: "
-        For CountFacher As Integer = 0 To KollegstufenFächer.Fächer.Count - 1
+        For CountFacher As Integer = 0 To Datei.Fächer.Count - 1
             If AusstehendeNoten(CountFacher) > 0 Then
-                Me.lblStatistik.Text &= KollegstufenFächer.Fächer(CountFacher).Name & " (" & AusstehendeNoten(CountFacher) & "), "
+                Me.lblStatistik.Text &= Datei.Fächer(CountFacher).Name & " (" & AusstehendeNoten(CountFacher) & "), "
             End If
         Next
 
@@ -165,17 +165,17 @@ Public Class frmKollegstufe
         Dim Punkte As Short
         Dim PunkteHolen As Short
         Dim GeteilterDurchschnitt As Integer
-        For CountFacher As Integer = 0 To KollegstufenFächer.Fächer.Count - 1
-            For CountHalbjahr As Integer = 0 To KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten.Length - 1
+        For CountFacher As Integer = 0 To Datei.Fächer.Count - 1
+            For CountHalbjahr As Integer = 0 To Datei.Fächer(CountFacher).HalbjahrNoten.Length - 1
                 Punkte = 0
                 GeteilterDurchschnitt = 0
 
-                Select Case KollegstufenFächer.Fächer(CountFacher).Wahl
+                Select Case Datei.Fächer(CountFacher).Wahl
                     ' The Wahl letter decides which half-years are averaged: L, C, S and X use
                     ' indices 0 to 3, A uses 0 to 1, B uses 2 to 3.
                     Case "L"c
                         For i As Short = 0 To 3
-                            PunkteHolen = KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten(i).GetDurchschnitt
+                            PunkteHolen = Datei.Fächer(CountFacher).HalbjahrNoten(i).GetDurchschnitt
 
                             If PunkteHolen > -1 Then
                                 Punkte += PunkteHolen
@@ -185,7 +185,7 @@ Public Class frmKollegstufe
                         Punkte = Punkte \ 2
                     Case "C"c, "S"c, "X"c
                         For i As Short = 0 To 3
-                            PunkteHolen = KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten(i).GetDurchschnitt
+                            PunkteHolen = Datei.Fächer(CountFacher).HalbjahrNoten(i).GetDurchschnitt
 
                             If PunkteHolen > -1 Then
                                 Punkte += PunkteHolen
@@ -194,7 +194,7 @@ Public Class frmKollegstufe
                         Next
                     Case "A"c
                         For i As Short = 0 To 1
-                            PunkteHolen = KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten(i).GetDurchschnitt
+                            PunkteHolen = Datei.Fächer(CountFacher).HalbjahrNoten(i).GetDurchschnitt
 
                             If PunkteHolen > -1 Then
                                 Punkte += PunkteHolen
@@ -203,7 +203,7 @@ Public Class frmKollegstufe
                         Next
                     Case "B"c
                         For i As Short = 2 To 3
-                            PunkteHolen = KollegstufenFächer.Fächer(CountFacher).HalbjahrNoten(i).GetDurchschnitt
+                            PunkteHolen = Datei.Fächer(CountFacher).HalbjahrNoten(i).GetDurchschnitt
 
                             If PunkteHolen > -1 Then
                                 Punkte += PunkteHolen
@@ -240,7 +240,7 @@ Public Class frmKollegstufe
 
             cmbNotenArt.Items.Clear()
 
-            Select Case KollegstufenFächer.Fächer(FächerIndex).Wahl
+            Select Case Datei.Fächer(FächerIndex).Wahl
                 Case "L"c : cmbNotenArt.Items.Add("12/1") : cmbNotenArt.Items.Add("12/2") : cmbNotenArt.Items.Add("13/1") : cmbNotenArt.Items.Add("13/2") : cmbNotenArt.Items.Add("Facharbeit") : cmbNotenArt.Items.Add("Abiturprüfung")
                 Case "C"c, "S"c : cmbNotenArt.Items.Add("12/1") : cmbNotenArt.Items.Add("12/2") : cmbNotenArt.Items.Add("13/1") : cmbNotenArt.Items.Add("13/2") : cmbNotenArt.Items.Add("Abiturprüfung")
                 Case "A"c : cmbNotenArt.Items.Add("12/1") : cmbNotenArt.Items.Add("12/2")
@@ -253,16 +253,16 @@ Public Class frmKollegstufe
             If cmbNotenArt.Items.IndexOf(cmbText) > -1 Then
                 cmbNotenArt.SelectedIndex = cmbNotenArt.Items.IndexOf(cmbText)
             Else
-                Dim FachWahl As Char = KollegstufenFächer.Fächer(FächerIndex).Wahl
+                Dim FachWahl As Char = Datei.Fächer(FächerIndex).Wahl
 
                 ' For Anfangsjahr 2010: from 1 Feb 2012 the default is 13/2, from 1 Sep 2011 13/1,
                 ' from 1 Mar 2011 12/2, and before that the first entry. A is excluded from 13/x
                 ' and B from 12/2 because their lists lack those entries.
-                If FachWahl <> "A"c AndAlso Now() >= New Date(KollegstufenFächer.Anfangsjahr + 2, 2, 1) Then
+                If FachWahl <> "A"c AndAlso Now() >= New Date(Datei.Anfangsjahr + 2, 2, 1) Then
                     cmbNotenArt.SelectedIndex = cmbNotenArt.Items.IndexOf("13/2")
-                ElseIf FachWahl <> "A"c AndAlso Now() >= New Date(KollegstufenFächer.Anfangsjahr + 1, 9, 1) Then
+                ElseIf FachWahl <> "A"c AndAlso Now() >= New Date(Datei.Anfangsjahr + 1, 9, 1) Then
                     cmbNotenArt.SelectedIndex = cmbNotenArt.Items.IndexOf("13/1")
-                ElseIf FachWahl <> "B"c AndAlso Now() >= New Date(KollegstufenFächer.Anfangsjahr + 1, 3, 1) Then
+                ElseIf FachWahl <> "B"c AndAlso Now() >= New Date(Datei.Anfangsjahr + 1, 3, 1) Then
                     cmbNotenArt.SelectedIndex = cmbNotenArt.Items.IndexOf("12/2")
                 Else
                     cmbNotenArt.SelectedIndex = 0
@@ -270,7 +270,7 @@ Public Class frmKollegstufe
 
             End If
 
-            txtLehrer.Text = KollegstufenFächer.Fächer(FächerIndex).Lehrer
+            txtLehrer.Text = Datei.Fächer(FächerIndex).Lehrer
 
             ZeigeHalbjahresdurchschnitt()
 
@@ -302,29 +302,29 @@ Public Class frmKollegstufe
         ' Only half-years offered in cmbNotenArt for this subject are shown, so the indices read
         ' here exist for its Wahl.
         If cmbNotenArt.Items.IndexOf("12/1") > -1 Then
-            Me.lblHalbjahresdurchschnitt.Text &= " 12/1: " & CInt(KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(0).GetDurchschnitt) & "; "
+            Me.lblHalbjahresdurchschnitt.Text &= " 12/1: " & CInt(Datei.Fächer(FächerIndex).HalbjahrNoten(0).GetDurchschnitt) & "; "
         End If
         If cmbNotenArt.Items.IndexOf("12/2") > -1 Then
-            Me.lblHalbjahresdurchschnitt.Text &= " 12/2: " & CInt(KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(1).GetDurchschnitt) & "; "
+            Me.lblHalbjahresdurchschnitt.Text &= " 12/2: " & CInt(Datei.Fächer(FächerIndex).HalbjahrNoten(1).GetDurchschnitt) & "; "
         End If
         If cmbNotenArt.Items.IndexOf("13/1") > -1 Then
-            Me.lblHalbjahresdurchschnitt.Text &= " 13/1: " & CInt(KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(2).GetDurchschnitt) & "; "
+            Me.lblHalbjahresdurchschnitt.Text &= " 13/1: " & CInt(Datei.Fächer(FächerIndex).HalbjahrNoten(2).GetDurchschnitt) & "; "
         End If
         If cmbNotenArt.Items.IndexOf("13/2") > -1 Then
             ' For L the 13/2 value is shown halved, the same factor ZeigeStatistik applies to L
             ' sums.
-            If KollegstufenFächer.Fächer(FächerIndex).Wahl = "L"c Then
-                Me.lblHalbjahresdurchschnitt.Text &= " 13/2: " & CInt(KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(3).GetDurchschnitt / 2) & "; "
+            If Datei.Fächer(FächerIndex).Wahl = "L"c Then
+                Me.lblHalbjahresdurchschnitt.Text &= " 13/2: " & CInt(Datei.Fächer(FächerIndex).HalbjahrNoten(3).GetDurchschnitt / 2) & "; "
             Else
-                Me.lblHalbjahresdurchschnitt.Text &= " 13/2: " & CInt(KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(3).GetDurchschnitt) & "; "
+                Me.lblHalbjahresdurchschnitt.Text &= " 13/2: " & CInt(Datei.Fächer(FächerIndex).HalbjahrNoten(3).GetDurchschnitt) & "; "
             End If
         End If
 
         If cmbNotenArt.Items.IndexOf("Facharbeit") > -1 Then
-            Me.lblHalbjahresdurchschnitt.Text &= " Facharbeit: " & CInt(KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(4).GetDurchschnitt) & "; "
+            Me.lblHalbjahresdurchschnitt.Text &= " Facharbeit: " & CInt(Datei.Fächer(FächerIndex).HalbjahrNoten(4).GetDurchschnitt) & "; "
         End If
         If cmbNotenArt.Items.IndexOf("Abiturprüfung") > -1 Then
-            Me.lblHalbjahresdurchschnitt.Text &= " Abiturprüfung: " & CInt(KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(5).GetDurchschnitt) & "; "
+            Me.lblHalbjahresdurchschnitt.Text &= " Abiturprüfung: " & CInt(Datei.Fächer(FächerIndex).HalbjahrNoten(5).GetDurchschnitt) & "; "
         End If
     End Sub
 
@@ -350,7 +350,7 @@ Public Class frmKollegstufe
                 Case "Abiturprüfung" : Me.NotenArtIndex = 5
             End Select
 
-            With KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex)
+            With Datei.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex)
                 For CountNoten As Integer = 0 To .Count - 1
                     lvi = lsvNoten.Items.Add("")
 
@@ -395,7 +395,7 @@ Public Class frmKollegstufe
     Private Sub cmdNeu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNeu.Click
         Using NeuNote As New frmNeuNote
             If NeuNote.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                With KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex)
+                With Datei.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex)
 
                     .Add(NeuNote.MündlichGewählt)
 
@@ -430,7 +430,7 @@ Public Class frmKollegstufe
 
             pnlNote.Enabled = True
 
-            With KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
+            With Datei.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
 
                 txtBeschreibung.Text = .Beschreibung
                 If .Punkte = -1 Then
@@ -487,7 +487,7 @@ Public Class frmKollegstufe
 
             If txtPunkte.Text.Trim = "" OrElse _
                 (Short.TryParse(txtPunkte.Text, Punkte) AndAlso Punkte >= -1 AndAlso Punkte <= 15) Then
-                With KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
+                With Datei.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
                     If Punkte <> .Punkte Then
                         .Punkte = Punkte
                         If Punkte = -1 Then
@@ -513,7 +513,7 @@ Public Class frmKollegstufe
 
     Private Sub dtpDatum_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDatum.ValueChanged
         If NichtsMachen = False AndAlso NotenIndex > -1 Then
-            With KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
+            With Datei.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
                 If .Datum <> dtpDatum.Value Then
                     .Datum = dtpDatum.Value
                     lsvNoten.SelectedItems(0).SubItems(1).Text = .Datum.ToShortDateString
@@ -528,7 +528,7 @@ Public Class frmKollegstufe
 
     Private Sub txtBeschreibung_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBeschreibung.Validated
         If NotenIndex > -1 Then
-            With KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
+            With Datei.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
                 If .Beschreibung <> txtBeschreibung.Text Then
                     .Beschreibung = txtBeschreibung.Text
                     lsvNoten.SelectedItems(0).SubItems(2).Text = .Beschreibung
@@ -540,7 +540,7 @@ Public Class frmKollegstufe
 
     Private Sub cmbMdlSchrftl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMdlSchrftl.SelectedIndexChanged
         If NichtsMachen = False AndAlso NotenIndex > -1 Then
-            With KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
+            With Datei.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex).Noten(NotenIndex)
                 If cmbMdlSchrftl.SelectedIndex = 0 Then
                     .IstMündlich = False
                 Else
@@ -558,8 +558,8 @@ Public Class frmKollegstufe
         If FächerIndex > -1 Then
             ' The name is compared and stored trimmed, so whitespace-only changes are not marked
             ' as unsaved.
-            If KollegstufenFächer.Fächer(FächerIndex).Lehrer <> txtLehrer.Text.Trim Then
-                KollegstufenFächer.Fächer(FächerIndex).Lehrer = Me.txtLehrer.Text.Trim
+            If Datei.Fächer(FächerIndex).Lehrer <> txtLehrer.Text.Trim Then
+                Datei.Fächer(FächerIndex).Lehrer = Me.txtLehrer.Text.Trim
                 KollegGespeichert = False
             End If
         End If
@@ -569,18 +569,18 @@ Public Class frmKollegstufe
         ' Pending edits in the text boxes are committed through their validation handlers before
         ' Speichern writes the data.
         Me.ValidateChildren()
-        Me.KollegstufenFächer.Speichern()
+        Me.Datei.Speichern()
         KollegGespeichert = True
     End Sub
 
     Private Sub cmdGesamtPunkte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGesamtPunkte.Click
-        Using HalbjahresEinbringungen As New frmHalbjahresEinbringungen(KollegstufenFächer.Fächer)
+        Using HalbjahresEinbringungen As New frmHalbjahresEinbringungen(Datei.Fächer)
             HalbjahresEinbringungen.ShowDialog()
         End Using
     End Sub
 
     Private Sub cmdEntfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEntfernen.Click
-        With KollegstufenFächer.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex)
+        With Datei.Fächer(FächerIndex).HalbjahrNoten(NotenArtIndex)
             .RemoveNote(NotenIndex)
 
             ' The position is read before tmrNotenArt_Tick rebuilds the list, renumbering the row
@@ -639,7 +639,7 @@ Public Class frmKollegstufe
             DialogAusgang = MessageBox.Show("Wollen Sie noch speichern?", "Schulnoten", Buttons, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
 
             If DialogAusgang = Windows.Forms.DialogResult.Yes Then
-                KollegstufenFächer.Speichern()
+                Datei.Speichern()
                 Return True
             ElseIf DialogAusgang = Windows.Forms.DialogResult.No Then
                 Return True
@@ -671,7 +671,7 @@ Public Class frmKollegstufe
     End Sub
 
     Private Sub mnuExtrasNotenstatistik_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExtrasNotenstatistik.Click
-        Using Verlauf As New frmVerlauf(KollegstufenFächer.Anfangsjahr, KollegstufenFächer.Fächer)
+        Using Verlauf As New frmVerlauf(Datei.Anfangsjahr, Datei.Fächer)
             Verlauf.ShowDialog()
         End Using
     End Sub
@@ -682,12 +682,12 @@ Public Class frmKollegstufe
     Private Sub txtAnfangsjahr_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAnfangsjahr.Validated
         Dim Anfangsjahr As Short
         If Short.TryParse(Me.txtAnfangsjahr.Text, Anfangsjahr) Then
-            If KollegstufenFächer.Anfangsjahr <> Anfangsjahr Then
-                KollegstufenFächer.Anfangsjahr = Anfangsjahr
+            If Datei.Anfangsjahr <> Anfangsjahr Then
+                Datei.Anfangsjahr = Anfangsjahr
                 KollegGespeichert = False
             End If
         Else
-            Me.txtAnfangsjahr.Text = KollegstufenFächer.Anfangsjahr.ToString
+            Me.txtAnfangsjahr.Text = Datei.Anfangsjahr.ToString
         End If
     End Sub
 
@@ -729,10 +729,10 @@ Public Class frmKollegstufe
             .Title = "Wählen Sie einen Exportdateinamen"
             ' The file name defaults to the user name with an .xml extension; an existing file is
             ' only overwritten after confirmation.
-            .FileName = KollegstufenFächer.BenutzerName & ".xml"
+            .FileName = Datei.BenutzerName & ".xml"
 
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                KollegstufenFächer.GetSpeicherungXML.Save(.FileName)
+                Datei.GetSpeicherungXML.Save(.FileName)
             End If
         End With
         Dialog.Dispose()

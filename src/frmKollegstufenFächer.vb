@@ -370,7 +370,7 @@ Public Class frmKollegstufenFächer
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         ' Text collects warnings, each ending in "{0}"; String.Format later turns every "{0}" into
         ' a line break, and an unchanged Text means no warning was added.
-        Dim index As Integer, blnCollo As Boolean, bln3Fach As Boolean, Text As String = "Fehler: {0}", intStunden As Integer = 20, Meldung As Collections.Generic.List(Of Schulnoten.Kollegstufe.clsKollegFach), FIndex As Integer
+        Dim index As Integer, blnCollo As Boolean, bln3Fach As Boolean, Text As String = "Fehler: {0}", intStunden As Integer = 20, Leistungskurse As Collections.Generic.List(Of Schulnoten.Kollegstufe.clsKollegFach), FIndex As Integer
 
         If cmbLK1.Text = cmbLK2.Text Then Text &= "Sie müssen zwei verschiedene LKs wählen!{0}"
         ' VB names are case-insensitive, so index here and Index further down are the same
@@ -394,12 +394,12 @@ Public Class frmKollegstufenFächer
         ' The default button is No, so pressing Enter on the warning does not save.
         If Text <> "Fehler: {0}" Then If MessageBox.Show(String.Format(Text & "{0}Wollen Sie trotzdem fortfahren?", Environment.NewLine), "Kollegstufenfächer", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
 
-        Meldung = AlteFächer.Leistungskurse
+        Leistungskurse = AlteFächer.Leistungskurse
         ' Existing LK entries are renamed in place instead of being added again.
-        If Meldung IsNot Nothing AndAlso Meldung.Count > 0 Then
-            Meldung(0).Name = cmbLK1.Text
-            If Meldung.Count > 1 Then
-                Meldung(1).Name = cmbLK2.Text
+        If Leistungskurse IsNot Nothing AndAlso Leistungskurse.Count > 0 Then
+            Leistungskurse(0).Name = cmbLK1.Text
+            If Leistungskurse.Count > 1 Then
+                Leistungskurse(1).Name = cmbLK2.Text
             ElseIf cmbLK2.Text <> "" Then
                 AlteFächer.Add(cmbLK2.Text, "L"c)
             End If
