@@ -44,7 +44,7 @@ Public Class frmHalbjahresEinbringungen
                     ' shown in brackets as a projection.
                     If Punkte_halbjahr = -1 Then
                         If Punkte.HalbjahresLeistungen(I, J) > -1 Then
-                            PunkteSubItem.Text = "(" & CType(Punkte.HalbjahresLeistungen(I, J), Integer) & ")"
+                            PunkteSubItem.Text = "(" & Punkte.HalbjahresLeistungen(I, J) & ")"
                         Else
                             PunkteSubItem.Text = ""
                         End If
@@ -52,7 +52,7 @@ Public Class frmHalbjahresEinbringungen
                         PunkteSubItem.Text = Punkte.HalbjahresLeistungen(I, J).ToString
                     End If
 
-                    If CType(Fächer(I).Wahl, String) = "L" Then '=============== Leistungskurs ================
+                    If Fächer(I).Wahl = "L"c Then '=============== Leistungskurs ================
 
                         If Punkte.HalbjahresLeistungen(I, J) > -1 Then
 
@@ -111,7 +111,7 @@ Public Class frmHalbjahresEinbringungen
 
                             ' Outside the counted semesters, semester 4 and the exam count only
                             ' for choices "C" and "S". Other subjects get the exam cell blanked.
-                            If CType(Fächer(I).Wahl, String) = "C" OrElse CType(Fächer(I).Wahl, String) = "S" Then
+                            If Fächer(I).Wahl = "C"c OrElse Fächer(I).Wahl = "S"c Then
                                 PunkteSubItem.BackColor = lblAbi.BackColor
                                 FachPunkte += Punkte.HalbjahresLeistungen(I, J)
                                 AbiturPunkte += Punkte.HalbjahresLeistungen(I, J)
@@ -141,7 +141,7 @@ Public Class frmHalbjahresEinbringungen
         lblAbi.Text = AbiturPunkte.ToString & " / 300"
 
         ' 840 = 330 + 210 + 300.
-        lblGesamt.Text = CType(GrundkursPunkte + LeistungskursPunkte + AbiturPunkte, String) & " / 840  (" & Kollegstufe.clsKollegFächer.GetAbiNote(CType(GrundkursPunkte + LeistungskursPunkte + AbiturPunkte, Int16)) & ")"
+        lblGesamt.Text = (GrundkursPunkte + LeistungskursPunkte + AbiturPunkte).ToString & " / 840  (" & Kollegstufe.clsKollegFächer.GetAbiNote(GrundkursPunkte + LeistungskursPunkte + AbiturPunkte) & ")"
 
         ' Ends the list just above the totals panel so the two don't overlap.
         lsvFächerHalbjahre.Height = tlpGesamtPunkte.Top - lsvFächerHalbjahre.Top - lsvFächerHalbjahre.Margin.Bottom

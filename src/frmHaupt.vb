@@ -91,7 +91,7 @@ Public Class frmHaupt
         cmbJahrgänge.Items.Clear()
         For j As Integer = 0 To Datei.Jahrgänge.Count - 1
             ' Shows the start year and the following year, e.g. 2023 becomes "2023/2024".
-            cmbJahrgänge.Items.Add((Datei.Jahrgänge(j).Jahrgang.ToString & "/" & Datei.Jahrgänge(j).Jahrgang + 1).ToString)
+            cmbJahrgänge.Items.Add(Datei.Jahrgänge(j).Jahrgang.ToString & "/" & Datei.Jahrgänge(j).Jahrgang + 1)
         Next
         cmbJahrgänge.SelectedIndex = cmbJahrgänge.Items.Count - 1
     End Sub

@@ -205,13 +205,13 @@ Public Class frmKollegstufenFächer
                 chk12Klasse.Enabled = False
                 chk13Klasse.Enabled = False
             Else
-                chk12Klasse.Checked = If(ausw.SubItems(2).Text = "X", True, False)
-                chk13Klasse.Checked = If(ausw.SubItems(3).Text = "X", True, False)
+                chk12Klasse.Checked = ausw.SubItems(2).Text = "X"
+                chk13Klasse.Checked = ausw.SubItems(3).Text = "X"
                 chk12Klasse.Enabled = True
                 chk13Klasse.Enabled = True
             End If
-            chk3Fach.Checked = If(ausw.SubItems(4).Text = "3. Abiturfach", True, False)
-            chkColloquium.Checked = If(ausw.SubItems(4).Text = "Colloquium", True, False)
+            chk3Fach.Checked = ausw.SubItems(4).Text = "3. Abiturfach"
+            chkColloquium.Checked = ausw.SubItems(4).Text = "Colloquium"
             NichtÄndern = False
             ausw = Nothing
             pnlFach.Enabled = True
@@ -505,8 +505,7 @@ nextschleife:
             If cmbFach.Text.Trim() = "" Then
                 cmbFach.Text = lsvGrundKurs.SelectedItems(0).Text
             Else
-                Dim str As String = cmbFach.Text
-                lsvGrundKurs.SelectedItems(0).Text = str
+                lsvGrundKurs.SelectedItems(0).Text = cmbFach.Text
                 tmpFachIndex = -1
                 For Index As Integer = 0 To Fächer.Count - 1
                     If Fächer(Index).Fach = lsvGrundKurs.SelectedItems(0).Text Then tmpFachIndex = Index

@@ -41,7 +41,7 @@ Public Class clsKollegstufe
     Public Sub Öffnen(ByVal Document As Xml.XmlDocument)
         Fächer = New clsKollegFächer
         Anfangsjahr = Short.Parse(Document.ChildNodes(0).Attributes("Anfangsjahr").InnerText)
-        If Anfangsjahr <= 0 Then Anfangsjahr = CShort(Now.Year)
+        If Anfangsjahr <= 0 Then Anfangsjahr = Now.Year
         Dim FächerXML As System.Xml.XmlNodeList = Document.SelectNodes("Kollegstufe/Fächer/Fach")
         For i = 0 To FächerXML.Count - 1
             Fächer.Add(FächerXML(i).Attributes("Name").InnerText, FächerXML(i).Attributes("Wahl").InnerText.Chars(0))
