@@ -40,8 +40,8 @@ Public Class frmNotenverteilungImJahr
             lblBeschreibung(i).BringToFront()
 
             lblMonat(i) = New Label
-            ' The bar sits 3 pixels above its caption. Paint later moves its top so that its
-            ' bottom stays there.
+            ' The bar sits 3 pixels above its caption. Aktualisieren later moves its top so that
+            ' its bottom stays there.
             lblMonat(i).Location = New Point(picNotenverteilung.Width / 12 * i, lblBeschreibung(i).Top - lblMonat(i).Height - 3)
             lblMonat(i).Parent = picNotenverteilung
             lblMonat(i).Visible = True
@@ -72,7 +72,7 @@ Public Class frmNotenverteilungImJahr
 
     End Sub
 
-    Public Sub Paint()
+    Public Sub Aktualisieren()
         ' Thirteen slots so that Datum.Month (1 to 12) indexes directly. Slot 0 stays unused. The
         ' arrays start at zero on every call.
         Dim Monatenote(12) As Long  'Gesamtnote in einem Monat
@@ -227,13 +227,13 @@ Public Class frmNotenverteilungImJahr
             End If
 
             ' Repaints with both selections final.
-            Paint()
+            Aktualisieren()
 
         End If
 
     End Sub
 
     Private Sub cmbFach_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFach.SelectedIndexChanged
-        Paint()
+        Aktualisieren()
     End Sub
 End Class
