@@ -1,8 +1,5 @@
 Public Class frmSpeicherungEditieren
 
-#Region "Global Variables"
-
-
     Public Sub New(ByVal document As Xml.XmlDocument)
 
         ' Dieser Aufruf ist für den Form-Designer erforderlich.
@@ -25,8 +22,6 @@ Public Class frmSpeicherungEditieren
         End Using
         txtSpeicherung.Select(0, 0)
     End Sub
-
-#End Region
 
     Private Sub cmdSpeichern_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSpeichern.Click
         ' No is the default, so Enter alone never applies.
