@@ -15,20 +15,18 @@ Public Class frmKollegstufenFächer
 
         'LK-Liste
         If IO.File.Exists(Application.StartupPath & "/KollegstufenFacher.txt") Then
-            Dim x As IO.StreamReader
+            Dim Leser As IO.StreamReader
             Dim Zeile() As String
             Dim Kopfzeile As String
 
-            x = New IO.StreamReader(Application.StartupPath & "/KollegstufenFacher.txt", True)
+            Leser = New IO.StreamReader(Application.StartupPath & "/KollegstufenFacher.txt", True)
             ' The first line is a header and is skipped.
-            Kopfzeile = x.ReadLine
-            Dim FachZeile As Integer = 1
+            Kopfzeile = Leser.ReadLine
             Dim FeldIndex As Integer = -1
-            Dim ZListe As String = ""
-            While x.Peek <> -1
+            While Leser.Peek <> -1
                 ' Columns are separated by "|": 0 subject, 1 Angebot letters, 2 basic-course
                 ' hours, 4 required half-years. Column 3 is not read here.
-                Zeile = x.ReadLine.Split("|"c)
+                Zeile = Leser.ReadLine.Split("|"c)
                 ' A line starting with ":" opens the next subject field, so subjects are grouped
                 ' by their position in the file. Entries before the first ":" keep the default
                 ' Kategorie.
@@ -52,7 +50,7 @@ Public Class frmKollegstufenFächer
                     End With
                 End If
             End While
-            x.Close()
+            Leser.Close()
         End If
 
         'LK-Zuordnung
